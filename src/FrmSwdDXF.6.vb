@@ -1,0 +1,65 @@
+Partial Public Class FrmSwdDXF
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Enter moves focus along a fixed chain: this box, then the check box, then the scale list.
+    ''' </summary>
+    Private Sub TxbNwidth_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxbNwidth.KeyPress
+        If e.KeyChar = ChrW(13) Then ChkNvalue.Focus()
+    End Sub
+
+    Private Sub ChkNvalue_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkNvalue.CheckedChanged
+        DxfHenkou = 1
+    End Sub
+
+    Private Sub ChkNvalue_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ChkNvalue.KeyPress
+        If e.KeyChar = ChrW(13) Then CmbScale.Focus()   '改行（キーボードから）
+    End Sub
+
+    Private Sub TxbDotPich_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxbDotPich.TextChanged
+        DxfHenkou = 1
+    End Sub
+
+    ''' <summary>
+    ''' Empty text becomes 1; any other text is parsed and rewritten with three decimals, e.g. "1.5"
+    ''' becomes "1.500". The rewrite fires TextChanged, so leaving the box marks a change even when
+    ''' the value stays the same.
+    ''' </summary>
+    Private Sub TxbDotPich_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxbDotPich.Leave
+        ' ドットピッチ のエラー処理
+        Dim Dpich As Single
+        If TxbDotPich.Text = "" Then
+            Dpich = 1
+        Else
+            Dpich = Convert.ToSingle(TxbDotPich.Text)
+        End If
+        TxbDotPich.Text = Format(Dpich, "0.000")
+    End Sub
+
+    Private Sub TxbDotPich_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxbDotPich.KeyPress
+        If e.KeyChar = ChrW(13) Then TxbMjSz0.Focus()   '改行（キーボードから）
+    End Sub
+
+    Private Sub TxbTxtWid_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxbTxtWid.TextChanged
+        DxfHenkou = 1
+    End Sub
+
+    ''' <summary>
+    ''' Same as dot pitch but with two decimals: empty gives "1.00", and "0.8" gives "0.80".
+    ''' </summary>
+    Private Sub TxbTxtWid_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxbTxtWid.Leave
+        ' 文字幅 のエラー処理
+        Dim Nwid As Single
+        If TxbTxtWid.Text = "" Then
+            Nwid = 1
+        Else
+            Nwid = Convert.ToSingle(TxbTxtWid.Text)
+        End If
+        TxbTxtWid.Text = Format(Nwid, "0.00")
+    End Sub
+
+    Private Sub TxbTxtWid_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxbTxtWid.KeyPress
+        If e.KeyChar = ChrW(13) Then TxbLayClm.Focus()   '改行（キーボードから）
+    End Sub
+
+End Class
