@@ -110,6 +110,42 @@ Module SweModule1
         End If
     End Sub
 
+    '■■■SWDファイルの読み込み
+    ''' <summary>
+    ''' Reads back what SaveFile writes, field by field in the same order. A file that does not
+    ''' begin with the SWD001 tag is left unread, and the values keep their previous contents.
+    ''' </summary>
+    Public Sub ReadFile(ByRef OFName As String)
+        Dim Z As Integer
+        Dim Reserve As String = ""
+        ' The file's user number is read past; UserNum stays the program's own.
+        Dim FileUser As String = ""
+        If System.IO.File.Exists(OFName) Then
+            Dim nf As Integer
+            nf = FreeFile()
+            FileOpen(nf, OFName, OpenMode.Input)
+            Input(nf, FileVer)
+            If FileVer = "SWD001" Then
+                Input(nf, Kenmei)
+                Input(nf, Bangou)
+                Input(nf, Gappi) : Input(nf, Tenko) : Input(nf, SikenP)
+                Input(nf, Saika) : Input(nf, Kaiten)
+                Input(nf, flgNchi) : Input(nf, flgQu) : Input(nf, flgQa) : Input(nf, QaType) : Input(nf, N1) : Input(nf, TokkiFont)
+                Input(nf, IntKeta) : Input(nf, RoundMeth) : Input(nf, HyojiCalc)
+                For Z = 0 To 3
+                    Input(nf, Reserve)
+                Next Z
+                Input(nf, Tokki)
+                For Z = 0 To N1 - 1
+                    Input(nf, Swdata(0, Z)) : Input(nf, Swdata(1, Z)) : Input(nf, Swdata(2, Z))
+                    Input(nf, Swkiji(0, Z)) : Input(nf, Swkiji(1, Z))
+                Next Z
+                Input(nf, FileUser)
+            End If
+            FileClose(nf)
+        End If
+    End Sub
+
     '■■■GGDファイルの読み込み
     Public Sub ReadGGD(ByRef OFName As String)
         Dim bufF() As String

@@ -995,15 +995,15 @@ Partial Public Class SwedenMain
                         ' 13.25 m on page 2 lies 65 mm below cy(5).
                         gdcm = (Swdata(2, i) - (10 * (pageCount - 1))) * 20
                         If Swdata(1, i) = 0 Then    '網点
-                            g.FillRectangle(BlueBrush, (cx(28) + 0.1) * DymX, (cy(5) + pgCm) * DymY, ((cx(31) - cx(28)) - 0.2) * DymX, (gdcm - pgCm) * DymY)
+                            g.FillRectangle(BlueBrush, (cx(28) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, ((cx(31) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
                         Else
-                            g.FillRectangle(RedBrush, (cx(28) + 0.1) * DymX, (cy(5) + pgCm) * DymY, ((cx(31) - cx(28)) - 0.2) * DymX, (gdcm - pgCm) * DymY)
+                            g.FillRectangle(RedBrush, (cx(28) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, ((cx(31) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
                         End If
                         pgCm = gdcm
                     Next
                 Case 1
-                    g.FillRectangle(BlueBrush, (cx(28) + 0.1) * DymX, (cy(5)) * DymY, ((cx(29) - cx(28)) - 0.2) * DymX, ((cy(6)) - (cy(5))) * DymY)
-                    g.FillRectangle(RedBrush, (cx(29) + 0.1) * DymX, (cy(5)) * DymY, ((cx(31) - cx(29)) - 0.2) * DymX, ((cy(6)) - (cy(5))) * DymY)
+                    g.FillRectangle(BlueBrush, (cx(28) + 0.1F) * DymX, (cy(5)) * DymY, ((cx(29) - cx(28)) - 0.2F) * DymX, ((cy(6)) - (cy(5))) * DymY)
+                    g.FillRectangle(RedBrush, (cx(29) + 0.1F) * DymX, (cy(5)) * DymY, ((cx(31) - cx(29)) - 0.2F) * DymX, ((cy(6)) - (cy(5))) * DymY)
                 Case 3
                     If pageCount = 1 Then
                         pgCm = 0
@@ -1026,19 +1026,19 @@ Partial Public Class SwedenMain
                             Select Case Swdata(4, i)
                                 Case 0
                                     pgX2 = ((cx(29) - cx(28)) * Swdata(0, i)) / 1000
-                                    g.FillRectangle(BlueBrush, (cx(28) + 0.1) * DymX, (cy(5) + pgCm) * DymY, (pgX2 - 0.2) * DymX, (gdcm - pgCm) * DymY)
+                                    g.FillRectangle(BlueBrush, (cx(28) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, (pgX2 - 0.2F) * DymX, (gdcm - pgCm) * DymY)
                                 Case Is <= 100
                                     pgX2 = (cx(29) - cx(28)) + ((cx(30) - cx(29)) * Swdata(4, i)) / 100
-                                    g.FillRectangle(BlueBrush, (cx(28) + 0.1) * DymX, (cy(5) + pgCm) * DymY, ((cx(29) - cx(28)) - 0.2) * DymX, (gdcm - pgCm) * DymY)
-                                    g.FillRectangle(RedBrush, (cx(29) + 0.1) * DymX, (cy(5) + pgCm) * DymY, (pgX2 - (cx(29) - cx(28)) - 0.2) * DymX, (gdcm - pgCm) * DymY)
+                                    g.FillRectangle(BlueBrush, (cx(28) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, ((cx(29) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
+                                    g.FillRectangle(RedBrush, (cx(29) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, (pgX2 - (cx(29) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
                                 Case Is > 800
                                     pgX2 = (cx(30) - cx(28)) + (cx(31) - cx(30)) + 0.2
-                                    g.FillRectangle(BlueBrush, (cx(28) + 0.1) * DymX, (cy(5) + pgCm) * DymY, ((cx(29) - cx(28)) - 0.2) * DymX, (gdcm - pgCm) * DymY)
-                                    g.FillRectangle(RedBrush, (cx(29) + 0.1) * DymX, (cy(5) + pgCm) * DymY, (pgX2 - (cx(29) - cx(28)) - 0.2) * DymX, (gdcm - pgCm) * DymY)
+                                    g.FillRectangle(BlueBrush, (cx(28) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, ((cx(29) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
+                                    g.FillRectangle(RedBrush, (cx(29) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, (pgX2 - (cx(29) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
                                 Case Else
                                     pgX2 = cx(30) - cx(28) + ((cx(31) - cx(30)) * (Math.Log10(Swdata(4, i)) - Math.Log10(100))) / (Math.Log10(800) - Math.Log10(100))
-                                    g.FillRectangle(BlueBrush, (cx(28) + 0.1) * DymX, (cy(5) + pgCm) * DymY, ((cx(29) - cx(28)) - 0.2) * DymX, (gdcm - pgCm) * DymY)
-                                    g.FillRectangle(RedBrush, (cx(29) + 0.1) * DymX, (cy(5) + pgCm) * DymY, (pgX2 - (cx(29) - cx(28)) - 0.2) * DymX, (gdcm - pgCm) * DymY)
+                                    g.FillRectangle(BlueBrush, (cx(28) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, ((cx(29) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
+                                    g.FillRectangle(RedBrush, (cx(29) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, (pgX2 - (cx(29) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
                             End Select
                         End If
                         pgX1 = pgX2
@@ -1374,7 +1374,7 @@ Partial Public Class SwedenMain
                             End If
                             ' Points at zero mid-depth are not drawn.
                             If pgY2 > 0 Then
-                                g.FillEllipse(Brushes.Red, ((cx(28) + pgX3) - 0.5) * DymX, ((cy(5) + pgY2) - 0.5) * DymY, 1 * DymX, 1 * DymY)
+                                g.FillEllipse(Brushes.Red, ((cx(28) + pgX3) - 0.5F) * DymX, ((cy(5) + pgY2) - 0.5F) * DymY, 1 * DymX, 1 * DymY)
                                 If Swdata(5, i) > 60 Then
                                     Ntxt = "<"
                                     g.DrawString(Ntxt, fnt7, Brushes.Red, ((cx(28) + pgX3) * DymX) - g.MeasureString(Ntxt, fnt7).Width, ((cy(5) + pgY2) * DymY) - (g.MeasureString(Ntxt, fnt7).Height * LinSpace))
@@ -1398,7 +1398,7 @@ Partial Public Class SwedenMain
                             If pgY2A <> 0 And pgX3A <> 0 Then
                                 g.DrawLine(pn2t, (cx(28) + pgX3A) * DymX, (cy(5) + pgY2A) * DymY, (cx(28) + pgX3) * DymX, (cy(5) + pgY2) * DymY)
                             End If
-                            g.FillEllipse(Brushes.Black, ((cx(28) + pgX3) - 0.5) * DymX, ((cy(5) + pgY2) - 0.5) * DymY, 1 * DymX, 1 * DymY)
+                            g.FillEllipse(Brushes.Black, ((cx(28) + pgX3) - 0.5F) * DymX, ((cy(5) + pgY2) - 0.5F) * DymY, 1 * DymX, 1 * DymY)
                             If Swdata(5, i) > 60 Then
                                 Ntxt = "<"
                                 g.DrawString(Ntxt, fnt7, Brushes.Black, ((cx(28) + pgX3) * DymX) - g.MeasureString(Ntxt, fnt7).Width, ((cy(5) + pgY2) * DymY) - (g.MeasureString(Ntxt, fnt7).Height * LinSpace))
@@ -1411,11 +1411,11 @@ Partial Public Class SwedenMain
                     Case 1
                         ' Soil codes 1, 2 and 3 get a fill; any other code leaves the interval
                         ' blank.
-                        g.FillRectangle(ClayBrush, (cx(50) + 0.3) * DymX, (cy(5) + pgCm) * DymY, ((cx(28) - (cx(50) + 0.7))) * DymX, (gdcm - pgCm) * DymY)
+                        g.FillRectangle(ClayBrush, (cx(50) + 0.3F) * DymX, (cy(5) + pgCm) * DymY, ((cx(28) - (cx(50) + 0.7F))) * DymX, (gdcm - pgCm) * DymY)
                     Case 2
-                        g.FillRectangle(SandBrush, (cx(50) + 0.3) * DymX, (cy(5) + pgCm) * DymY, ((cx(28) - (cx(50) + 0.7))) * DymX, (gdcm - pgCm) * DymY)
+                        g.FillRectangle(SandBrush, (cx(50) + 0.3F) * DymX, (cy(5) + pgCm) * DymY, ((cx(28) - (cx(50) + 0.7F))) * DymX, (gdcm - pgCm) * DymY)
                     Case 3
-                        g.FillRectangle(GravBrush, (cx(50) + 0.3) * DymX, (cy(5) + pgCm) * DymY, ((cx(28) - (cx(50) + 0.7))) * DymX, (gdcm - pgCm) * DymY)
+                        g.FillRectangle(GravBrush, (cx(50) + 0.3F) * DymX, (cy(5) + pgCm) * DymY, ((cx(28) - (cx(50) + 0.7F))) * DymX, (gdcm - pgCm) * DymY)
                 End Select
                 pgX1 = pgX2
                 pgCm = gdcm
