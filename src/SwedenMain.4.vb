@@ -36,7 +36,7 @@ Partial Public Class SwedenMain
 
         HenkouFlg = 0
         ' The title shows only the last part of the path, e.g. "C:\data\A01.SWD" gives "A01.SWD".
-        Dim FNAME() As String = Split(OFName, "\")
+        Dim FNAME() As String = Split(System.IO.Path.GetFileName(OFName), "\")
         MeFName = FNAME(UBound(FNAME))
         Me.Text = TestName & " - " & MeFName
         Me.TxbNumber.Focus()
@@ -67,7 +67,7 @@ Partial Public Class SwedenMain
                         SVName = OFName
 
                     Case "GTD"
-                        Bun = Split(OFName, "\")
+                        Bun = Split(System.IO.Path.GetFileName(OFName), "\")
                         ' Drops the last four characters of the file name to get the number, e.g.
                         ' "A01.GTD" gives "A01"; this assumes a three-letter extension.
                         Bangou = Mid(Bun(UBound(Bun)), 1, Bun(UBound(Bun)).Length - 4)
@@ -78,7 +78,7 @@ Partial Public Class SwedenMain
                         SVName = Bangou & ".SWD"
 
                     Case "GGD", "G25"
-                        Bun = Split(OFName, "\")
+                        Bun = Split(System.IO.Path.GetFileName(OFName), "\")
                         Bangou = Mid(Bun(UBound(Bun)), 1, Bun(UBound(Bun)).Length - 4)
                         ReadGGD((OFName))
                         WLFname = OFName
@@ -121,7 +121,7 @@ Partial Public Class SwedenMain
         End With
 
         If OFName <> "" Then
-            Fname = Split(OFName, "\")
+            Fname = Split(System.IO.Path.GetFileName(OFName), "\")
             MeFName = Fname(UBound(Fname))
             Me.Text = TestName & " - " & MeFName
         End If

@@ -1,0 +1,88 @@
+''' <summary>
+''' Drives the program the way a person would: the main window as the program starts it, and an
+''' answer for each modal window that a job opens.
+''' </summary>
+Friend Module Person
+
+    ''' <summary>The main window, the same instance that My.Application opens at the start.</summary>
+    Function Main() As SwedenMain
+        Dim f = Sweden1.My.MyProject.Forms.SwedenMain
+        If Not f.Visible Then f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' Runs the job; each modal window that opens meanwhile gets the next answer, in order, and
+    ''' every answer must be used.
+    ''' </summary>
+    Sub Answering(job As Action, ParamArray answers() As Action(Of Form))
+        Dim pending As New Queue(Of Action(Of Form))(answers)
+        Dim last As Form = Nothing
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick,
+            Sub()
+                If last IsNot Nothing AndAlso Not last.Visible Then last = Nothing
+                Dim top = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(w) w.Modal AndAlso w.Visible)
+                If top Is Nothing OrElse top Is last OrElse pending.Count = 0 Then Return
+                last = top
+                pending.Dequeue()(top)
+            End Sub
+        t.Start()
+        Try
+            job()
+        Finally
+            t.Dispose()
+        End Try
+        Assert.Empty(pending)
+    End Sub
+
+    ''' <summary>Presses the button with this text.</summary>
+    Function Press(text As String) As Action(Of Form)
+        Return Sub(w) Find(Of Button)(w, Function(b) b.Text = text).PerformClick()
+    End Function
+
+    ''' <summary>Types the file name into a file dialog and presses its Open or Save button.</summary>
+    Function Choose(fileName As String) As Action(Of Form)
+        Return Sub(w)
+                   Find(Of ComboBox)(w, Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = fileName
+                   Find(Of Button)(w, Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>Looks at the window, then closes it.</summary>
+    Function Seen(look As Action(Of Form)) As Action(Of Form)
+        Return Sub(w)
+                   look(w)
+                   w.Close()
+               End Sub
+    End Function
+
+    Function Find(Of T As Control)(parent As Control, fits As Func(Of T, Boolean)) As T
+        For Each c As Control In parent.Controls
+            If TypeOf c Is T AndAlso fits(CType(c, T)) Then Return CType(c, T)
+            Dim inner = Find(c, fits)
+            If inner IsNot Nothing Then Return inner
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>A new folder for the files of one test.</summary>
+    Function Folder() As String
+        Dim d = Path.Combine(Path.GetTempPath(), "sweden1-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(d)
+        Return d
+    End Function
+
+    ''' <summary>Writes a sheet in SaveFile's layout: the header, then rows of Wsw, Na, D, soil, memo.</summary>
+    Function SheetFile(dir As String, name As String, ParamArray rows() As String) As String
+        Dim p = Path.Combine(dir, name)
+        File.WriteAllText(p, """SWD001""" & vbLf & """調査A""" & vbLf & """A01""" & vbLf &
+                          """2026/12/01"",""晴れ"",""山田""" & vbLf & """手動"",""半自動""" & vbLf &
+                          "1,1,1,0," & rows.Length & ",9" & vbLf & "1,0,0" & vbLf &
+                          """re"",""se"",""r"",""ve""" & vbLf & """特記""" & vbLf &
+                          String.Join(vbLf, rows) & vbLf & """機能限定試用版""" & vbLf)
+        Return p
+    End Function
+
+End Module
