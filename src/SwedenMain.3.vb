@@ -15,8 +15,9 @@ Partial Public Class SwedenMain
 
     Private Sub BtnCombLo_Click(sender As Object, e As EventArgs) Handles BtnCombLo.Click
         With CustomDataGridView1
-            ' A merge needs a row below the current one, so on the last row nothing happens.
-            If Not .Rows.Count > Grid1NowRow + 1 Then Exit Sub
+            ' A merge needs a row below the current one, not counting the blank new-entry row, so on
+            ' the last row nothing happens.
+            If Not .Rows.Count - 1 > Grid1NowRow + 1 Then Exit Sub
 
             Dim i As Integer
 

@@ -14,19 +14,25 @@ Friend Module Person
 
     ''' <summary>
     ''' Runs the job; each modal window that opens meanwhile gets the next answer, in order, and
-    ''' every answer must be used.
+    ''' every answer must be used. A window that no answer is left for is closed and fails the test.
     ''' </summary>
     Sub Answering(job As Action, ParamArray answers() As Action(Of Form))
         Dim pending As New Queue(Of Action(Of Form))(answers)
+        Dim unasked As New List(Of String)
         Dim last As Form = Nothing
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick,
             Sub()
                 If last IsNot Nothing AndAlso Not last.Visible Then last = Nothing
                 Dim top = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(w) w.Modal AndAlso w.Visible)
-                If top Is Nothing OrElse top Is last OrElse pending.Count = 0 Then Return
+                If top Is Nothing OrElse top Is last Then Return
                 last = top
-                pending.Dequeue()(top)
+                If pending.Count = 0 Then
+                    unasked.Add(top.Text)
+                    top.Close()
+                Else
+                    pending.Dequeue()(top)
+                End If
             End Sub
         t.Start()
         Try
@@ -35,6 +41,7 @@ Friend Module Person
             t.Dispose()
         End Try
         Assert.Empty(pending)
+        Assert.Empty(unasked)
     End Sub
 
     ''' <summary>Presses the button with this text.</summary>
