@@ -31,7 +31,9 @@ Friend Module Person
                     unasked.Add(top.Text)
                     top.Close()
                 Else
-                    pending.Dequeue()(top)
+                    ' Answered after the tick returns, so that a window the answer opens is answered too.
+                    Dim answer = pending.Dequeue()
+                    top.BeginInvoke(Sub() answer(top))
                 End If
             End Sub
         t.Start()
