@@ -46,6 +46,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub EnterMovesThroughTheHeaderToTheGrid()
         Dim f = Main()
+        f.MsNewdata.PerformClick()
         f.TxbChosamei.Focus()
         Application.DoEvents()
         Key(f.TxbChosamei, ChrW(13))
