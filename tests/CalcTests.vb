@@ -1,8 +1,12 @@
 Public Class CalcTests
 
+    ''' <summary>The program has started, so its start no longer resets the flags that a test sets.</summary>
+    Public Sub New()
+        Main()
+    End Sub
+
     ''' <summary>Puts rows of Wsw, Na, D and soil class into the module and works the sheet out.</summary>
     Private Shared Sub Calc(ParamArray rows()() As Object)
-        Main()
         N1 = rows.Length
         For i = 0 To N1 - 1
             Swdata(0, i) = rows(i)(0) : Swdata(1, i) = rows(i)(1) : Swdata(2, i) = rows(i)(2) : Swkiji(0, i) = rows(i)(3)

@@ -114,12 +114,8 @@ Public Class DialogTests
     Public Sub DxfNeedsTwoRows()
         Dim f = Main()
         N1 = 1
-        Dim message As String = ""
-        Answering(Sub() f.TSDXF.PerformClick(), Sub(w)
-                                                    message = w.Text
-                                                    Press("OK")(w)
-                                                End Sub)
-        Assert.Equal("DXFファイル作成", message)
+        Answering(Sub() f.TSDXF.PerformClick(), Press("OK"))
+        Assert.Equal("DXFファイル作成", Pressed.Last())
     End Sub
 
     <Fact>

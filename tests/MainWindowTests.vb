@@ -147,12 +147,8 @@ Public Class MainWindowTests
     Public Sub QuitWithChangesAsksAndCancelKeepsTheWindow()
         Dim f = Main()
         HenkouFlg = 1
-        Dim question As String = ""
-        Answering(Sub() f.MsQuit.PerformClick(), Sub(w)
-                                                     question = w.Text
-                                                     Press("Cancel")(w)
-                                                 End Sub)
-        Assert.Equal("スクリューウエイト貫入試験", question)
+        Answering(Sub() f.MsQuit.PerformClick(), Press("Cancel"))
+        Assert.Equal("スクリューウエイト貫入試験", Pressed.Last())
         Assert.True(f.Visible)
     End Sub
 

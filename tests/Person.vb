@@ -19,13 +19,17 @@ Friend Module Person
     Sub Answering(job As Action, ParamArray answers() As Action(Of Form))
         Dim pending As New Queue(Of Action(Of Form))(answers)
         Dim unasked As New List(Of String)
-        Dim last As Form = Nothing
+        Dim last As Form = Nothing, seen As Form = Nothing
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick,
             Sub()
                 If last IsNot Nothing AndAlso Not last.Visible Then last = Nothing
                 Dim top = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(w) w.Modal AndAlso w.Visible)
-                If top Is Nothing OrElse top Is last Then Return
+                ' A window is answered once it has stayed on top for a whole tick, not while the
+                ' window above it is still closing.
+                Dim settled = top Is seen
+                seen = top
+                If top Is Nothing OrElse top Is last OrElse Not settled Then Return
                 last = top
                 If pending.Count = 0 Then
                     unasked.Add(top.Text)
@@ -46,9 +50,15 @@ Friend Module Person
         Assert.Empty(unasked)
     End Sub
 
+    ''' <summary>The titles of the windows that Press answered, the latest last.</summary>
+    Friend ReadOnly Pressed As New List(Of String)
+
     ''' <summary>Presses the button with this text.</summary>
     Function Press(text As String) As Action(Of Form)
-        Return Sub(w) Find(Of Button)(w, Function(b) b.Text = text).PerformClick()
+        Return Sub(w)
+                   Pressed.Add(w.Text)
+                   Find(Of Button)(w, Function(b) b.Text = text).PerformClick()
+               End Sub
     End Function
 
     ''' <summary>Types the file name into a file dialog and presses its Open or Save button.</summary>
