@@ -111,10 +111,11 @@ Public Class FrmOption
             Next
         Next
 
-        ' The option globals are changed in place by SetToMem, OptionRead and the defaults button.
-        ' These copies let Closing undo all of them.
         ' The same form is shown again after it closes, so an OK of an earlier showing is cleared.
         OkFlg = 0
+
+        ' The option globals are changed in place by SetToMem, OptionRead and the defaults button.
+        ' These copies let Closing undo all of them.
         tpHatchFlg = HatchFlg
         tpHatchType = HatchType
         tpIntKeta = IntKeta

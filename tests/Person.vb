@@ -100,7 +100,7 @@ Friend Module Person
                           """2026/12/01"",""晴れ"",""山田""" & vbLf & """手動"",""半自動""" & vbLf &
                           "1,1,1,0," & rows.Length & ",9" & vbLf & "1,0,0" & vbLf &
                           """re"",""se"",""r"",""ve""" & vbLf & """特記""" & vbLf &
-                          String.Join(vbLf, rows) & vbLf & """機能限定試用版""" & vbLf)
+                          String.Join(vbLf, rows) & vbLf & """U/N00000000000001""" & vbLf)
         Return p
     End Function
 
