@@ -1,8 +1,13 @@
 Public Class MainWindowTests
 
-    Private Shared Sub Key(c As Control, ch As Char)
-        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyPressEventArgs(ch)})
+    ''' <summary>Raises a control's event as a key press or a click on it does.</summary>
+    Private Shared Sub Raise(c As Control, onEvent As String, e As EventArgs)
+        GetType(Control).GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
         Application.DoEvents()
+    End Sub
+
+    Private Shared Sub Key(c As Control, ch As Char)
+        Raise(c, "OnKeyPress", New KeyPressEventArgs(ch))
     End Sub
 
     ''' <summary>Types the rows into the grid of the main window.</summary>
@@ -155,7 +160,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub TheUserLabelOpensNothingInTheTrial()
         Dim f = Main()
-        Answering(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.LblUser, {EventArgs.Empty}))
+        Answering(Sub() Raise(f.LblUser, "OnClick", EventArgs.Empty))
         Assert.Equal("機能限定試用版", f.LblUser.Text)
     End Sub
 
