@@ -69,14 +69,6 @@ Friend Module Person
                End Sub
     End Function
 
-    ''' <summary>Looks at the window, then closes it.</summary>
-    Function Seen(look As Action(Of Form)) As Action(Of Form)
-        Return Sub(w)
-                   look(w)
-                   w.Close()
-               End Sub
-    End Function
-
     Function Find(Of T As Control)(parent As Control, fits As Func(Of T, Boolean)) As T
         For Each c As Control In parent.Controls
             If TypeOf c Is T AndAlso fits(CType(c, T)) Then Return CType(c, T)
