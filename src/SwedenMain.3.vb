@@ -112,6 +112,7 @@ Partial Public Class SwedenMain
         TxbTenki.Text = ""
         TxbTokki.Text = ""
         CustomDataGridView1.Rows.Clear()
+        N1 = 1
 
         ' Reset after the text boxes are cleared, because clearing them raises TextChanged, which
         ' sets HenkouFlg to 1.

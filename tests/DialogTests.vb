@@ -111,14 +111,6 @@ Public Class DialogTests
     End Sub
 
     <Fact>
-    Public Sub DxfNeedsTwoRows()
-        Dim f = Main()
-        N1 = 1
-        Answering(Sub() f.TSDXF.PerformClick(), Press("OK"))
-        Assert.Equal("DXFファイル作成", Pressed.Last())
-    End Sub
-
-    <Fact>
     Public Sub HelpShowsTheUsageAndTheVersion()
         Dim f = Main()
         Dim usage As String = "", version As String = ""

@@ -142,9 +142,13 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub TextTableNeedsTwoRows()
+    Public Sub AfterANewSheetTheDxfAndTheTextTableRefuseTheBlankSheet()
         Dim f = Main()
-        N1 = 1
+        HenkouFlg = 0
+        Answering(Sub() f.MsOpen.PerformClick(), Choose(SheetFile(Folder(), "A01.SWD", "1000,10,0.25,""1"",""""", "1000,20,0.5,""2"",""""")))
+        f.MsNewdata.PerformClick()
+        Answering(Sub() f.TSDXF.PerformClick(), Press("OK"))
+        Assert.Equal("DXFファイル作成", Pressed.Last())
         Answering(Sub() f.MSCalcText.PerformClick())
     End Sub
 
