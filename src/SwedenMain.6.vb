@@ -53,7 +53,9 @@ Partial Public Class SwedenMain
         flgCont = 0
         pageCount = 1   'ページ数の初期値
         ' Printing goes straight to the printer only for sequential printing with preview off.
-        ' Every other case previews.
+        ' Every other case previews. The printer dialog and the preview may leave their own
+        ' controller in the document, so each run starts from the standard one.
+        PrintDataSheet1.PrintController = New System.Drawing.Printing.StandardPrintController
         If flgSeqPri = 1 And SPflgPreview = 0 Then
             'プリンタを起動し印刷を開始
             PrintDataSheet1.Print()

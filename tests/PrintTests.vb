@@ -5,10 +5,13 @@ Public Class PrintTests
         Return Enumerable.Range(1, count).Select(Function(i) String.Format(Globalization.CultureInfo.InvariantCulture, "1000,{0},{1},""{2}"",""""", (i Mod 7) * 4, i * stepMetres, 1 + i Mod 3)).ToArray()
     End Function
 
-    ''' <summary>Runs the job and notes, page by page, the file, the N flag and whether more pages follow.</summary>
+    ''' <summary>
+    ''' Runs the job and notes, page by page, the file, the N flag, whether more pages follow and
+    ''' whether the page is drawn for the preview rather than for the printer.
+    ''' </summary>
     Private Shared Function Pages(f As SwedenMain, job As Action, ParamArray answers() As Action(Of Form)) As List(Of String)
         Dim seen As New List(Of String)
-        Dim note As Printing.PrintPageEventHandler = Sub(s, e) seen.Add(Path.GetFileName(OFName) & " " & flgNchi & " " & e.HasMorePages)
+        Dim note As Printing.PrintPageEventHandler = Sub(s, e) seen.Add(Path.GetFileName(OFName) & " " & flgNchi & " " & e.HasMorePages & If(f.PrintDataSheet1.PrintController.IsPreview, " preview", ""))
         AddHandler f.PrintDataSheet1.PrintPage, note
         Try
             Answering(job, answers)
@@ -36,7 +39,7 @@ Public Class PrintTests
         Assert.Equal(2, MaxPage)
         Assert.Equal({0, 39, 54}, {LpNO(0), LpNO(1), LpNO(2)})
         Assert.Equal({44, 88}, {TLpNO(1), TLpNO(2)})
-        Assert.Equal({"D01.SWD 1 True", "D01.SWD 1 False"}, seen)
+        Assert.Equal({"D01.SWD 1 True preview", "D01.SWD 1 False preview"}, seen)
     End Sub
 
     <Fact>
@@ -53,7 +56,7 @@ Public Class PrintTests
     Public Sub PrinterSettingsOkShowsThePreview()
         Dim f = Opened(SheetFile(Folder(), "P01.SWD", Rows(4, 0.25F)))
         Dim seen = Pages(f, Sub() f.MsPSetting.PerformClick(), Press("OK"), ClosePreview)
-        Assert.Equal(1, seen.Count)
+        Assert.Equal({"P01.SWD 1 False preview"}, seen)
     End Sub
 
     <Fact>
@@ -67,9 +70,12 @@ Public Class PrintTests
                              s.BtnFSelect.PerformClick()
                              s.ChkNchi.Checked = False : s.ChkPreView.Checked = True : s.ChkShosiki.Checked = True
                              s.BtnSeqPrint.PerformClick()
+                             s.ChkPreView.Checked = False
+                             s.BtnSeqPrint.PerformClick()
                              s.BtnClose.PerformClick()
                          End Sub, Choose("""" & deep & """ """ & small & """"), ClosePreview)
-        Assert.Equal({"D01.SWD 0 True", "D01.SWD 0 True", "S02.SWD 0 False"}, seen)
+        Assert.Equal({"D01.SWD 0 True preview", "D01.SWD 0 True preview", "S02.SWD 0 False preview",
+                      "D01.SWD 0 True", "D01.SWD 0 True", "S02.SWD 0 False"}, seen)
         Assert.Equal(0, SPi)
         Assert.Equal(1, pageCount)
     End Sub
