@@ -212,8 +212,8 @@ Partial Public Class FrmSwdDXF
         For k = 0 To LwidBox.Length - 1
             If LwidBox(k).Equals(sender) Then selectBox = k : Exit For
         Next
-        ' An empty box falls back to 0.2; non-numeric text makes Convert.ToSingle throw here.
-        If LwidBox(selectBox).Text = "" Then Slw = 0.2 Else Slw = Convert.ToSingle(LwidBox(selectBox).Text)
+        ' An empty or non-numeric box falls back to 0.2.
+        If Not Single.TryParse(LwidBox(selectBox).Text, Slw) Then Slw = 0.2
         ' This normalises the value to two decimals; for example 0.2 becomes "0.20".
         LwidBox(selectBox).Text = Format(Slw, "0.00")
     End Sub
@@ -239,8 +239,8 @@ Partial Public Class FrmSwdDXF
         For k = 0 To MojiSzBox.Length - 1
             If MojiSzBox(k).Equals(sender) Then selectBox = k : Exit For
         Next
-        ' An empty box falls back to 1.
-        If MojiSzBox(selectBox).Text = "" Then Slw = 1 Else Slw = Convert.ToSingle(MojiSzBox(selectBox).Text)
+        ' An empty or non-numeric box falls back to 1.
+        If Not Single.TryParse(MojiSzBox(selectBox).Text, Slw) Then Slw = 1
         MojiSzBox(selectBox).Text = Format(Slw, "0.00")
     End Sub
 
@@ -249,8 +249,8 @@ Partial Public Class FrmSwdDXF
     End Sub
     Private Sub TxbNPt_Leave(sender As Object, e As EventArgs) Handles TxbNPt.Leave
         Dim Slw As Single
-        ' An empty box falls back to 1.
-        If TxbNPt.Text = "" Then Slw = 1 Else Slw = Convert.ToSingle(TxbNPt.Text)
+        ' An empty or non-numeric box falls back to 1.
+        If Not Single.TryParse(TxbNPt.Text, Slw) Then Slw = 1
         TxbNPt.Text = Format(Slw, "0.00")
     End Sub
     Private Sub TxbNPt_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TxbNPt.KeyPress
@@ -270,6 +270,7 @@ Partial Public Class FrmSwdDXF
     Private Sub BtnMakeDXF_Click(sender As Object, e As EventArgs) Handles BtnMakeDXF.Click
         Dim msgTxt As String
         Dim selectionProperly As DialogResult
+        CancelFlg = 0   ' 次の動作を実効ありとする
         With SaveDxfDialog1
             .FileName = Bangou
             .Filter = "DXFファイル(* .DXF)|*.DXF|すべてのファイル (*.*)|*.*"

@@ -62,26 +62,31 @@ Public Class FrmOption
         ' 46 x 26 matches the designer size of the PicHatch boxes. Resizing them there leaves part
         ' of the image unfilled.
         pic.FillRectangle(hBrush2, 0, 0, 46, 26)
+        pic.Dispose()
         With PicHatchS1
             .Image = New Bitmap(.Size.Width, .Size.Height)
             pic = Graphics.FromImage(.Image)
         End With
         pic.FillRectangle(hBrush4, 0, 0, 46, 26)
+        pic.Dispose()
         With PicHatchG1
             .Image = New Bitmap(.Size.Width, .Size.Height)
             pic = Graphics.FromImage(.Image)
         End With
         pic.FillRectangle(hBrush5, 0, 0, 46, 26)
+        pic.Dispose()
         With PicHatchC2
             .Image = New Bitmap(.Size.Width, .Size.Height)
             pic = Graphics.FromImage(.Image)
         End With
         pic.FillRectangle(hBrush1, 0, 0, 46, 26)
+        pic.Dispose()
         With PicHatchS2
             .Image = New Bitmap(.Size.Width, .Size.Height)
             pic = Graphics.FromImage(.Image)
         End With
         pic.FillRectangle(hBrush3, 0, 0, 46, 26)
+        pic.Dispose()
         With PicHatchG2
             .Image = New Bitmap(.Size.Width, .Size.Height)
             pic = Graphics.FromImage(.Image)
@@ -446,14 +451,14 @@ Public Class FrmOption
 
     End Sub
     ''' <summary>
-    ''' Any value other than 0 or 2 becomes 1, including blank, 1, 5 and -1. CShort rounds first, so
-    ''' "0.4" stays 0 and "2.4" stays 2. Numeric text beyond the Short range makes CShort throw.
+    ''' Any value other than 0 or 2 becomes 1, including blank, 1, 5, -1 and numbers beyond the Short
+    ''' range. The value is rounded first, as CShort does, so "0.4" stays 0 and "2.4" stays 2.
     ''' </summary>
     Private Sub TxbKeta_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxbKeta.Leave
 
         Dim TmpKeta As Short
 
-        If IsNumeric(TxbKeta.Text) AndAlso (CShort(TxbKeta.Text) = 0 Or CShort(TxbKeta.Text) = 2) Then
+        If IsNumeric(TxbKeta.Text) AndAlso (Math.Round(CDbl(TxbKeta.Text)) = 0 Or Math.Round(CDbl(TxbKeta.Text)) = 2) Then
             TmpKeta = CShort(TxbKeta.Text)
         Else
             TmpKeta = 1
@@ -541,7 +546,7 @@ Public Class FrmOption
     ''' </summary>
     Private Sub OptionRead()
 
-        ' Holds 51 lines. A longer file overruns the array during the read loop.
+        ' Holds 51 lines; the read stops there, past the 41 lines that are parsed.
         Dim oDat(50) As String
         Dim tDat() As String
 
@@ -574,7 +579,7 @@ Public Class FrmOption
                     FileOpen(iFile, fName, OpenMode.Input)
 
                     ' データ読込み
-                    Do Until EOF(iFile)
+                    Do Until EOF(iFile) OrElse fLen > UBound(oDat)
                         oDat(fLen) = LineInput(iFile)
                         fLen = fLen + 1
                     Loop

@@ -174,10 +174,11 @@ Public Class FrmSeqPrint
             ' takes focus away first; the bound check leaves the blank new-entry row in place.
             If .Rows.Count > 1 AndAlso Grid2NowRow < .Rows.Count - 1 Then .Rows.RemoveAt(Grid2NowRow)
             fileN = .Rows.Count - 1
-            ' Only rows from the deleted position onward need their header numbers shifted down by
-            ' one.
+            ' Only rows from the deleted position onward need their header numbers and their
+            ' PrtFiles entries shifted down by one.
             For i = Grid2NowRow To fileN - 1
                 .Rows(i).HeaderCell.Value = (i + 1).ToString()
+                PrtFiles(i) = .Rows(i).Cells(0).Value
             Next
         End With
 
@@ -196,8 +197,7 @@ Public Class FrmSeqPrint
 
         'データグリッドビューに表示されているファイルを変数に代入
         With PrintDataView1
-            ' PrtFiles is reloaded from the grid because deletions only change the rows, not the
-            ' array.
+            ' PrtFiles is reloaded from the grid, so it prints the rows as they stand.
             fileN = .Rows.Count - 1
             For SPi = 0 To fileN - 1
                 PrtFiles(SPi) = .Rows(SPi).Cells(0).Value

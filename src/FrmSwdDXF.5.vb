@@ -275,7 +275,7 @@ dxTextEx:
                 LNum = LNum + 1 : Tables2(LNum) = "100"
                 LNum = LNum + 1 : Tables2(LNum) = "AcDbSymbolTableRecord"
                 LNum = LNum + 1 : Tables2(LNum) = "100"
-                LNum = LNum + 1 : Tables2(LNum) = "AcDbTextStyleTableRecord"
+                LNum = LNum + 1 : Tables2(LNum) = "AcDbLayerTableRecord"
                 LNum = LNum + 1 : Tables2(LNum) = "  2"
                 LNum = LNum + 1 : Tables2(LNum) = dxLO(lyNo)
                 LNum = LNum + 1 : Tables2(LNum) = " 70"
@@ -361,10 +361,10 @@ dxTextEx:
     End Sub
     Private Sub TxbHoseichi_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbHoseichi.Leave
         Dim numWk As Single
-        ' An empty field falls back to 1.0. Non-numeric text makes Convert.ToSingle throw a
-        ' FormatException under the current culture. Reformatting, for example "1" to "1.000",
-        ' changes the text and so raises TextChanged, which sets DxfHenkou again.
-        If TxbHoseichi.Text = "" Then numWk = 1.0# Else numWk = Convert.ToSingle(TxbHoseichi.Text)
+        ' An empty or non-numeric field falls back to 1.0; numbers are read in the current
+        ' culture. Reformatting, for example "1" to "1.000", changes the text and so raises
+        ' TextChanged, which sets DxfHenkou again.
+        If Not Single.TryParse(TxbHoseichi.Text, numWk) Then numWk = 1.0#
         TxbHoseichi.Text = Format(numWk, "0.000")
     End Sub
     Private Sub TxbHoseichi_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbHoseichi.KeyPress
@@ -377,7 +377,7 @@ dxTextEx:
     End Sub
     Private Sub TxbKijunX_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbKijunX.Leave
         Dim numWk As Single
-        If TxbKijunX.Text = "" Then numWk = 20.0# Else numWk = Convert.ToSingle(TxbKijunX.Text)
+        If Not Single.TryParse(TxbKijunX.Text, numWk) Then numWk = 20.0#
         TxbKijunX.Text = Format(numWk, "0.0")
     End Sub
     Private Sub TxbKijunX_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbKijunX.KeyPress
@@ -390,7 +390,7 @@ dxTextEx:
     End Sub
     Private Sub TxbKijunY_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbKijunY.Leave
         Dim numWk As Single
-        If TxbKijunY.Text = "" Then numWk = 20.0# Else numWk = Convert.ToSingle(TxbKijunY.Text)
+        If Not Single.TryParse(TxbKijunY.Text, numWk) Then numWk = 20.0#
         TxbKijunY.Text = Format(numWk, "0.0")
     End Sub
     Private Sub TxbKijunY_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbKijunY.KeyPress
@@ -403,7 +403,7 @@ dxTextEx:
     End Sub
     Private Sub TxbClmWid_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbClmWid.Leave
         Dim numWk As Single
-        If TxbClmWid.Text = "" Then numWk = 6.0# Else numWk = Convert.ToSingle(TxbClmWid.Text)
+        If Not Single.TryParse(TxbClmWid.Text, numWk) Then numWk = 6.0#
         TxbClmWid.Text = Format(numWk, "0.0")
     End Sub
     Private Sub TxbClmWid_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbClmWid.KeyPress
@@ -416,7 +416,7 @@ dxTextEx:
     End Sub
     Private Sub TxbFlgDeg_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbFlgDeg.Leave
         Dim numWk As Single
-        If TxbFlgDeg.Text = "" Then numWk = 20.0# Else numWk = Convert.ToSingle(TxbFlgDeg.Text)
+        If Not Single.TryParse(TxbFlgDeg.Text, numWk) Then numWk = 20.0#
         TxbFlgDeg.Text = Format(numWk, "0.0")
     End Sub
     Private Sub TxbFlgDeg_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbFlgDeg.KeyPress
@@ -429,7 +429,7 @@ dxTextEx:
     End Sub
     Private Sub TxbSwOfSet_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbSwOfSet.Leave
         Dim numWk As Single
-        If TxbSwOfSet.Text = "" Then numWk = 20.0# Else numWk = Convert.ToSingle(TxbSwOfSet.Text)
+        If Not Single.TryParse(TxbSwOfSet.Text, numWk) Then numWk = 20.0#
         TxbSwOfSet.Text = Format(numWk, "0.0")
     End Sub
     Private Sub TxbSwOfSet_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbSwOfSet.KeyPress
@@ -450,7 +450,7 @@ dxTextEx:
     End Sub
     Private Sub TxbWwsw_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbWwsw.Leave
         Dim numWk As Single
-        If TxbWwsw.Text = "" Then numWk = 10.0# Else numWk = Convert.ToSingle(TxbWwsw.Text)
+        If Not Single.TryParse(TxbWwsw.Text, numWk) Then numWk = 10.0#
         TxbWwsw.Text = Format(numWk, "0.0")
     End Sub
     Private Sub TxbWwsw_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbWwsw.KeyPress
@@ -463,7 +463,7 @@ dxTextEx:
     End Sub
     Private Sub TxbWnsw1_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbWnsw1.Leave
         Dim numWk As Single
-        If TxbWnsw1.Text = "" Then numWk = 10.0# Else numWk = Convert.ToSingle(TxbWnsw1.Text)
+        If Not Single.TryParse(TxbWnsw1.Text, numWk) Then numWk = 10.0#
         TxbWnsw1.Text = Format(numWk, "0.0")
     End Sub
     Private Sub TxbWnsw1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbWnsw1.KeyPress
@@ -476,7 +476,7 @@ dxTextEx:
     End Sub
     Private Sub TxbWnsw2_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbWnsw2.Leave
         Dim numWk As Single
-        If TxbWnsw2.Text = "" Then numWk = 15.0# Else numWk = Convert.ToSingle(TxbWnsw2.Text)
+        If Not Single.TryParse(TxbWnsw2.Text, numWk) Then numWk = 15.0#
         TxbWnsw2.Text = Format(numWk, "0.0")
     End Sub
     Private Sub TxbWnsw2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbWnsw2.KeyPress
@@ -489,7 +489,7 @@ dxTextEx:
     End Sub
     Private Sub TxbNOfSet_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbNOfSet.Leave
         Dim numWk As Single
-        If TxbNOfSet.Text = "" Then numWk = 20.0# Else numWk = Convert.ToSingle(TxbNOfSet.Text)
+        If Not Single.TryParse(TxbNOfSet.Text, numWk) Then numWk = 20.0#
         TxbNOfSet.Text = Format(numWk, "0.0")
     End Sub
     Private Sub TxbNOfSet_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbNOfSet.KeyPress
@@ -510,7 +510,7 @@ dxTextEx:
     End Sub
     Private Sub TxbNmax_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbNmax.Leave
         Dim numWk As Single
-        If TxbNmax.Text = "" Then numWk = 50.0# Else numWk = Convert.ToSingle(TxbNmax.Text)
+        If Not Single.TryParse(TxbNmax.Text, numWk) Then numWk = 50.0#
         ' The maximum count is shown with no decimals, so 12.6 is displayed as "13". The stored
         ' text is rounded, not truncated.
         TxbNmax.Text = Format(numWk, "0")
@@ -525,7 +525,7 @@ dxTextEx:
     End Sub
     Private Sub TxbNdiv_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbNdiv.Leave
         Dim numWk As Single
-        If TxbNdiv.Text = "" Then numWk = 10.0# Else numWk = Convert.ToSingle(TxbNdiv.Text)
+        If Not Single.TryParse(TxbNdiv.Text, numWk) Then numWk = 10.0#
         TxbNdiv.Text = Format(numWk, "0")
     End Sub
     Private Sub TxbNdiv_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbNdiv.KeyPress
@@ -538,7 +538,7 @@ dxTextEx:
     End Sub
     Private Sub TxbNwidth_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbNwidth.Leave
         Dim numWk As Single
-        If TxbNwidth.Text = "" Then numWk = 25.0# Else numWk = Convert.ToSingle(TxbNwidth.Text)
+        If Not Single.TryParse(TxbNwidth.Text, numWk) Then numWk = 25.0#
         TxbNwidth.Text = Format(numWk, "0.0")
     End Sub
 End Class

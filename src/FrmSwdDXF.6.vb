@@ -21,17 +21,15 @@ Partial Public Class FrmSwdDXF
     End Sub
 
     ''' <summary>
-    ''' Empty text becomes 1; any other text is parsed and rewritten with three decimals, e.g. "1.5"
+    ''' Empty or non-numeric text becomes 1; a number is rewritten with three decimals, e.g. "1.5"
     ''' becomes "1.500". The rewrite fires TextChanged, so leaving the box marks a change even when
     ''' the value stays the same.
     ''' </summary>
     Private Sub TxbDotPich_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxbDotPich.Leave
         ' ドットピッチ のエラー処理
         Dim Dpich As Single
-        If TxbDotPich.Text = "" Then
+        If Not Single.TryParse(TxbDotPich.Text, Dpich) Then
             Dpich = 1
-        Else
-            Dpich = Convert.ToSingle(TxbDotPich.Text)
         End If
         TxbDotPich.Text = Format(Dpich, "0.000")
     End Sub
@@ -50,10 +48,8 @@ Partial Public Class FrmSwdDXF
     Private Sub TxbTxtWid_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxbTxtWid.Leave
         ' 文字幅 のエラー処理
         Dim Nwid As Single
-        If TxbTxtWid.Text = "" Then
+        If Not Single.TryParse(TxbTxtWid.Text, Nwid) Then
             Nwid = 1
-        Else
-            Nwid = Convert.ToSingle(TxbTxtWid.Text)
         End If
         TxbTxtWid.Text = Format(Nwid, "0.00")
     End Sub

@@ -157,8 +157,8 @@ Partial Public Class SwedenMain
         Saika = TxbSouchi.Text
         Kaiten = TxbKaiten.Text
         Tokki = TxbTokki.Text
-        ' CSng throws an exception if the font-size text is not a number.
-        TokkiFont = CSng(TxbTokkiFont.Text)
+        ' An empty or non-numeric font size falls back to 9, as leaving the box does.
+        If Not Single.TryParse(TxbTokkiFont.Text, TokkiFont) Then TokkiFont = 9.0
         If ChkNchi.Checked = True Then flgNchi = 1 Else flgNchi = 0
         If ChkQu.Checked = True Then flgQu = 1 Else flgQu = 0
         If ChkShiji.Checked = True Then flgQa = 1 Else flgQa = 0
@@ -278,8 +278,8 @@ Partial Public Class SwedenMain
     End Sub
     Private Sub BtnDel_Click(sender As Object, e As EventArgs) Handles BtnDel.Click
         With CustomDataGridView1
-            ' At least one row always remains.
-            If .Rows.Count > 1 Then .Rows.RemoveAt(Grid1NowRow)
+            ' At least one row always remains, and the blank new-entry row is not removed.
+            If .Rows.Count > 1 AndAlso Grid1NowRow < .Rows.Count - 1 Then .Rows.RemoveAt(Grid1NowRow)
         End With
         CustomDataGridView1.Focus()
     End Sub

@@ -532,11 +532,9 @@ Partial Public Class SwedenMain
     Private Sub TxbTokkiFont_Leave(sender As Object, e As EventArgs) Handles TxbTokkiFont.Leave
         Dim cln1 As Single
 
-        If TxbTokkiFont.Text = "" Then
+        ' An empty or non-numeric box falls back to 9.
+        If Not Single.TryParse(Me.TxbTokkiFont.Text, cln1) Then
             cln1 = 9.0
-        Else
-            ' Non-numeric text makes Convert.ToSingle throw FormatException.
-            cln1 = Convert.ToSingle(Me.TxbTokkiFont.Text)
         End If
         ' Rewrites the value with one decimal, so "12" becomes "12.0". This raises TextChanged, so
         ' HenkouFlg becomes 1 even when the value is unchanged.

@@ -12,6 +12,7 @@ Partial Public Class SwedenMain
                 Case DialogResult.Yes
                     If SVName = "" Then                 'データファイルが指定されていなければ
                         FileNewsave()                   'ファイル指定を行い、保存
+                        If CancelFlg = 1 Then Exit Sub  ' 保存がキャンセルされたら開かない
                         WLFname = SVName
                     Else                                'データファイルが指定されていれば保存
                         DataSetToMem()
@@ -86,6 +87,9 @@ Partial Public Class SwedenMain
                         ' the ggd or g25 file is left untouched by Save.
                         SVName = Bangou & ".SWD"
 
+                    Case Else
+                        ' Any other file is not read, so the open stops as if cancelled.
+                        CancelFlg = 1
                 End Select
             Else
                 CancelFlg = 1
@@ -97,6 +101,7 @@ Partial Public Class SwedenMain
         Dim FSel As DialogResult
         Dim Fname() As String
 
+        CancelFlg = 0
         Dim Filt As String = TestName & "(*.SWD)|*.SWD|"
         With SaveFileDialog1
             ' The current number is offered as the default name, so an imported file suggests its
@@ -117,6 +122,7 @@ Partial Public Class SwedenMain
                 HenkouFlg = 0
             Else
                 CancelFlg = 1
+                ans = vbCancel
             End If
         End With
 

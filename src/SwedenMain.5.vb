@@ -64,10 +64,10 @@ Partial Public Class SwedenMain
                 ' DPT = 10.4 stays on one page unless the row count forces more.
                 MaxPage = Int(DPT / 10) + 1
             Else
-                ' Shallow soundings are paged by row count instead. Example: N1 = 91 gives Int(90
-                ' / 45) + 1 = 3 pages.
+                ' Shallow soundings are paged by row count instead, 44 new rows a page as the table
+                ' steps. Example: N1 = 90 gives Int(88 / 44) + 1 = 3 pages.
                 If N1 > 45 Then
-                    MaxPage = Int((N1 - 1) / 45) + 1
+                    MaxPage = Int((N1 - 2) / 44) + 1
                 Else
                     MaxPage = 1
                 End If
@@ -257,6 +257,7 @@ Partial Public Class SwedenMain
         ' The font shrinks in 0.1 pt steps from 10.5 pt until the text fits the cell minus a 6 mm
         ' margin. Text that never fits is drawn at the last size tried, about 4 pt.
         For FontScl = 10.5 To 4 Step -0.1
+            fntN.Dispose()
             fntN = New Font("ＭＳ ゴシック", FontScl)
             If g.MeasureString(Ntxt, fntN).Width <= ((cx(3) - cx(1) - 6) * DymX) Then Exit For
         Next
@@ -267,6 +268,7 @@ Partial Public Class SwedenMain
 
         Ntxt = DDtxt(1, 4)
         For FontScl = 10 To 4 Step -0.1
+            fntN.Dispose()
             fntN = New Font("ＭＳ ゴシック", FontScl)
             If g.MeasureString(Ntxt, fntN).Width <= ((cx(6) - cx(4) - 5) * DymX) Then Exit For
         Next
@@ -277,6 +279,7 @@ Partial Public Class SwedenMain
         g.DrawString(Ntxt, fnt10N, Brushes.Black, (cx(0) * DymX), ((cy(2) + cy(3)) * DymY / 2) - (g.MeasureString(Ntxt, fnt10N).Height * LinSpace))
         Ntxt = DDtxt(2, 2)
         For FontScl = 12 To 4 Step -0.1
+            fntN.Dispose()
             fntN = New Font("ＭＳ ゴシック", FontScl)
             If g.MeasureString(Ntxt, fntN).Width <= ((cx(3) - cx(7) - 10) * DymX) Then Exit For
         Next
@@ -295,6 +298,7 @@ Partial Public Class SwedenMain
 
         Ntxt = DDtxt(2, 4)
         For FontScl = 10 To 4 Step -0.1
+            fntN.Dispose()
             fntN = New Font("ＭＳ ゴシック", FontScl)
             If g.MeasureString(Ntxt, fntN).Width <= ((cx(6) - cx(4) - 5) * DymX) Then Exit For
         Next
@@ -305,6 +309,7 @@ Partial Public Class SwedenMain
         g.DrawString(Ntxt, fnt9N, Brushes.Black, ((cx(0) + cx(7)) * DymX / 2) - (g.MeasureString(Ntxt, fnt9N).Width / 2), ((cy(3) + cy(4)) * DymY / 2) - (g.MeasureString(Ntxt, fnt9N).Height * LinSpace))
         Ntxt = DDtxt(3, 2)
         For FontScl = 9 To 4 Step -0.1
+            fntN.Dispose()
             fntN = New Font("ＭＳ ゴシック", FontScl)
             If g.MeasureString(Ntxt, fntN).Width <= ((cx(8) - cx(7) - 2) * DymX) Then Exit For
         Next
@@ -313,6 +318,7 @@ Partial Public Class SwedenMain
         g.DrawString(Ntxt, fnt9N, Brushes.Black, ((cx(8) + cx(9)) * DymX / 2) - (g.MeasureString(Ntxt, fnt9N).Width / 2), ((cy(3) + cy(4)) * DymY / 2) - (g.MeasureString(Ntxt, fnt9N).Height * LinSpace))
         Ntxt = DDtxt(3, 4)
         For FontScl = 9 To 4 Step -0.1
+            fntN.Dispose()
             fntN = New Font("ＭＳ ゴシック", FontScl)
             If g.MeasureString(Ntxt, fntN).Width <= ((cx(10) - cx(9) - 2) * DymX) Then Exit For
         Next
@@ -321,6 +327,7 @@ Partial Public Class SwedenMain
         g.DrawString(Ntxt, fnt9N, Brushes.Black, ((cx(10) + cx(11)) * DymX / 2) - (g.MeasureString(Ntxt, fnt9N).Width / 2), ((cy(3) + cy(4)) * DymY / 2) - (g.MeasureString(Ntxt, fnt9N).Height * LinSpace))
         Ntxt = DDtxt(3, 6)
         For FontScl = 9 To 4 Step -0.1
+            fntN.Dispose()
             fntN = New Font("ＭＳ ゴシック", FontScl)
             If g.MeasureString(Ntxt, fntN).Width <= ((cx(6) - cx(11) - 2) * DymX) Then Exit For
         Next
@@ -519,6 +526,7 @@ Partial Public Class SwedenMain
 
         Ntxt = DDtxt(4, 2)
         For FontScl = 7 To 4 Step -0.1
+            fntN.Dispose()
             fntN = New Font("ＭＳ 明朝", FontScl)
             If g.MeasureString(Ntxt, fntN).Width <= ((cx(22) - cx(21)) * DymX) Then Exit For
         Next
@@ -558,6 +566,7 @@ Partial Public Class SwedenMain
 
         Ntxt = DDtxt(4, 5)
         For FontScl = 7 To 4 Step -0.1
+            fntN.Dispose()
             fntN = New Font("ＭＳ 明朝", FontScl)
             If g.MeasureString(Ntxt, fntN).Width <= ((cx(25) - cx(24)) * DymX) Then Exit For
         Next
@@ -584,6 +593,7 @@ Partial Public Class SwedenMain
                 g.DrawString(Ntxt, fnt7P, Brushes.Black, ((cx(40 + i) + cx(41 + i)) * DymX / 2) - (g.MeasureString(Ntxt, fnt7P).Width / 2), ((cy(4) + ((cy(5) - cy(4)) * 3 / 4)) * DymY) - (g.MeasureString(Ntxt, fnt7P).Height * LinSpace))
                 ' Headers 12 and 13 get a small raised 2 after their third-line text.
                 If j = 12 Or j = 13 Then
+                    fntN.Dispose()
                     fntN = New Font("ＭＳ 明朝", 4)
                     g.DrawString("2", fntN, Brushes.Black, (((cx(40 + i) + cx(41 + i)) - 1.5) * DymX / 2) + (g.MeasureString(Ntxt, fnt7P).Width / 2), ((cy(4) + ((cy(5) - cy(4)) * 3 / 4)) * DymY) - (g.MeasureString(Ntxt, fnt7P).Height * LinSpace))
                 End If
@@ -629,6 +639,7 @@ Partial Public Class SwedenMain
                 Ntxt = DDtxt(5, 9)
                 If GraphSel = 3 And flgNchi = 1 Then
                     g.DrawString(Ntxt, fnt7Pi, Brushes.Black, ((cx(29) + cx(31)) * DymX / 2) - (g.MeasureString(Ntxt, fnt7Pi).Width), ((cy(4) + ((cy(5) - cy(4)) * 2 / 4)) * DymY) - (g.MeasureString(Ntxt, fnt7Pi).Height * LinSpace))
+                    fntN.Dispose()
                     fntN = New Font("ＭＳ 明朝", 6)
                     Ntxt = "  換算Ｎ値"
                     g.DrawString(Ntxt, fntN, Brushes.Red, ((cx(29) + cx(31)) * DymX / 2), ((cy(4) + ((cy(5) - cy(4)) * 2 / 4)) * DymY) - (g.MeasureString(Ntxt, fntN).Height * LinSpace))
@@ -808,6 +819,7 @@ Partial Public Class SwedenMain
             Ntxt = qtext(5)
             ' Soil names shrink from 9 pt until they fit the column.
             For FontScl = 9 To 4 Step -0.1
+                fntN.Dispose()
                 fntN = New Font("ＭＳ ゴシック", FontScl)
                 If g.MeasureString(Ntxt, fntN).Width <= ((cx(26) - cx(25)) * DymX) Then Exit For
             Next
@@ -1085,6 +1097,7 @@ Partial Public Class SwedenMain
         End Select
 
         '文書2009.4.13追加
+        fntN.Dispose()
         fntN = New Font("ＭＳ ゴシック", TokkiFont)
         ' Tokki wraps inside an fw by 10 mm rectangle, and lines beyond it are clipped.
         Dim rectf As New RectangleF((cx(0) + 4) * DymX, (cy(6) + 5) * DymY, fw * DymX, 10 * DymY)
@@ -1319,6 +1332,8 @@ Partial Public Class SwedenMain
                 pgX1 = ((cx(29) - cx(28)) * Swdata(0, LpNO(pageCount - 1))) / 1000
             Case Is <= 100
                 pgX1 = (cx(29) - cx(28)) + ((cx(30) - cx(29)) * Swdata(4, LpNO(pageCount - 1))) / 100
+            Case Is > 800
+                pgX1 = (cx(30) - cx(28)) + (cx(31) - cx(30)) + 0.2
             Case Else
                 pgX1 = cx(30) - cx(28) + ((cx(31) - cx(30)) * (Math.Log10(Swdata(4, LpNO(pageCount - 1))) - Math.Log10(100))) / (Math.Log10(800) - Math.Log10(100))
         End Select

@@ -19,9 +19,9 @@ Partial Public Class SwedenMain
                 ' 3 pages.
                 MaxPage = Int(DPT / 10) + 1
             ElseIf N1 > 45 Then
-                ' Shallow tests still spill over by row count at 45 rows per page, e.g. N1 = 46
-                ' gives Int(45/45)+1 = 2 pages.
-                MaxPage = Int((N1 - 1) / 45) + 1
+                ' Shallow tests still spill over by row count, 44 new rows a page as the table
+                ' steps, e.g. N1 = 90 gives Int(88/44)+1 = 3 pages.
+                MaxPage = Int((N1 - 2) / 44) + 1
             Else
                 MaxPage = 1
             End If
@@ -123,6 +123,8 @@ Partial Public Class SwedenMain
         ' 拡張子で出力形式を決める
         fext = Split(TxtFname, ".")
         EnKey = StrConv(Mid(fext(UBound(fext)), 1, 3), vbUpperCase)
+        ' Any other extension has no format, so no file is made.
+        If EnKey <> "TXT" And EnKey <> "CSV" Then Exit Sub
         fn = FreeFile()
         ' Output mode replaces an existing file of the same name.
         FileOpen(fn, TxtFname, OpenMode.Output)

@@ -19,7 +19,7 @@ Public Class DialogTests
     Public Sub OptionsCancelRollsBackTheDefaultsAndARead()
         Dim f = Main()
         Dim sod = Path.Combine(Folder(), "x.SOD")
-        File.WriteAllLines(sod, {"Dicimals=0", "Rounding=1", "ColumnShow=3", "ClayR=5", "ClayG=6", "ClayB=7"})
+        File.WriteAllLines(sod, {"Dicimals=0", "Rounding=1", "ColumnShow=3", "ClayR=5", "ClayG=6", "ClayB=7"}.Concat(Enumerable.Repeat("Memo=", 60)))
         Answering(Sub() f.MsOption.PerformClick(), Sub(w) CType(w, FrmOption).BtnOK.PerformClick())
         IntKeta = 2 : RoundMeth = 0 : HatchFlg = 1 : ClmRGB(1, 0) = 10 : ClmRGB(2, 0) = 20
         Dim o As FrmOption = Nothing
@@ -67,7 +67,9 @@ Public Class DialogTests
         f.ChkNchi.Checked = (nchi = 1)
         N1 = 3
         Dim name = Path.Combine(Folder(), "A01.DXF")
-        Answering(Sub() f.TSDXF.PerformClick(), Sub(w) CType(w, FrmSwdDXF).BtnMakeDXF.PerformClick(), Choose(name), Press("OK"), Sub(w) CType(w, FrmSwdDXF).BtnCancel.PerformClick())
+        ' A cancelled save dialog first, then the file.
+        Answering(Sub() f.TSDXF.PerformClick(), Sub(w) CType(w, FrmSwdDXF).BtnMakeDXF.PerformClick(), Press("Cancel"),
+                  Sub(w) CType(w, FrmSwdDXF).BtnMakeDXF.PerformClick(), Choose(name), Press("OK"), Sub(w) CType(w, FrmSwdDXF).BtnCancel.PerformClick())
         Return File.ReadAllText(name)
     End Function
 
@@ -79,7 +81,7 @@ Public Class DialogTests
         Next
         Dim layers = System.Text.RegularExpressions.Regex.Matches(text, "\r\n  8\r\n([^\r]*)\r\n").Cast(Of System.Text.RegularExpressions.Match).Select(Function(m) m.Groups(1).Value).Distinct()
         Assert.Equal({"Sweden"}, layers)
-        Assert.Contains("  2" & vbCrLf & "ADD_LINE", text)
+        Assert.Contains("AcDbLayerTableRecord" & vbCrLf & "  2" & vbCrLf & "ADD_LINE", text)
         Assert.DoesNotContain("換算Ｎ値", Dxf(0))
     End Sub
 
@@ -88,11 +90,18 @@ Public Class DialogTests
         Dim f = Main()
         N1 = 3
         Dim ini = Path.Combine(Sweden1.My.MyProject.Application.Info.DirectoryPath, "SWDDXF.INI")
+        Dim left As String = ""
         Try
             Answering(Sub() f.TSDXF.PerformClick(),
                       Sub(w)
                           Dim d = CType(w, FrmSwdDXF)
                           d.TxbKijunX.Text = "35" : d.TxbKijunY.Text = "12.5" : d.CmbScale.Text = "1/200" : d.ChkNvalue.Checked = True
+                          ' Text that is no number falls back to each box's default when the box is left.
+                          For Each box In {d.TxbHoseichi, d.TxbLwidClm, d.TxbDotPich, d.TxbTxtWid}
+                              box.Text = "x"
+                              Raise(box, "OnLeave", EventArgs.Empty)
+                          Next
+                          left = String.Join(" ", d.TxbHoseichi.Text, d.TxbLwidClm.Text, d.TxbDotPich.Text, d.TxbTxtWid.Text)
                           d.BtnSaveQ.PerformClick()
                       End Sub)
             Dim shown As String = ""
@@ -104,6 +113,7 @@ Public Class DialogTests
                           shown &= " / " & String.Join(" ", d.TxbKijunX.Text, d.CmbScale.Text, d.ChkNvalue.Checked)
                           d.BtnCancel.PerformClick()
                       End Sub, Press("Cancel"), Sub(w) CType(w, FrmSwdDXF).BtnCancel.PerformClick(), Press("No"))
+            Assert.Equal("1.000 0.20 1.000 1.00", left)
             Assert.Equal("35.0 12.5 1/200 True / 20.0 1/100 False", shown)
         Finally
             File.Delete(ini)

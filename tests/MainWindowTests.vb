@@ -1,11 +1,5 @@
 Public Class MainWindowTests
 
-    ''' <summary>Raises a control's event as a key press or a click on it does.</summary>
-    Private Shared Sub Raise(c As Control, onEvent As String, e As EventArgs)
-        GetType(Control).GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
-        Application.DoEvents()
-    End Sub
-
     Private Shared Sub Key(c As Control, ch As Char)
         Raise(c, "OnKeyPress", New KeyPressEventArgs(ch))
     End Sub
@@ -63,6 +57,9 @@ Public Class MainWindowTests
         f.TxbTokkiFont.Focus()
         Application.DoEvents()
         Assert.False(f.BtnIns.Enabled)
+        f.TxbTokkiFont.Text = "大"
+        Raise(f.TxbTokkiFont, "OnLeave", EventArgs.Empty)
+        Assert.Equal("9.0", f.TxbTokkiFont.Text)
     End Sub
 
     <Fact>
@@ -75,6 +72,9 @@ Public Class MainWindowTests
         OnRow(f, 0, f.BtnDel)
         Assert.Equal(3, f.CustomDataGridView1.Rows.Count)
         Assert.Equal("||||", Cells(f, 0))
+        ' The blank new-entry row at the bottom stays.
+        OnRow(f, 2, f.BtnDel)
+        Assert.Equal(3, f.CustomDataGridView1.Rows.Count)
     End Sub
 
     <Fact>
@@ -99,7 +99,9 @@ Public Class MainWindowTests
     <Fact>
     Public Sub SheetToMemoryFillsBlanksAndSoilCodes()
         Dim f = Sheet({1000.0F, 10.0F, 0.25F, "2", "0"}, {Nothing, 20.0F, 0.5F, "0", ""}, {500.0F, 5.0F, 0.75F, "7", "x"}, {250.0F, 5.0F, 1.0F, "3", Nothing})
+        f.TxbTokkiFont.Text = ""
         Answering(Sub() f.MsSaveAs.PerformClick(), Choose(Path.Combine(Folder(), "m.SWD")))
+        Assert.Equal(9.0F, TokkiFont)
         Assert.Equal(4, N1)
         Assert.Equal(1000.0F, Swdata(0, 1))
         Assert.Equal("〃", Swkiji(1, 0))
@@ -158,6 +160,10 @@ Public Class MainWindowTests
         HenkouFlg = 1
         Answering(Sub() f.MsQuit.PerformClick(), Press("Cancel"))
         Assert.Equal("スクリューウエイト貫入試験", Pressed.Last())
+        Assert.True(f.Visible)
+        ' Yes, then cancelling the save dialog, keeps the window too.
+        SVName = ""
+        Answering(Sub() f.MsQuit.PerformClick(), Press("Yes"), Press("Cancel"))
         Assert.True(f.Visible)
     End Sub
 

@@ -61,6 +61,12 @@ Friend Module Person
                End Sub
     End Function
 
+    ''' <summary>Raises a control's event as a key press, a click on it or leaving it does.</summary>
+    Sub Raise(c As Control, onEvent As String, e As EventArgs)
+        GetType(Control).GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>Types the file name into a file dialog and presses its Open or Save button.</summary>
     Function Choose(fileName As String) As Action(Of Form)
         Return Sub(w)

@@ -43,13 +43,18 @@ Public Class PrintTests
     End Sub
 
     <Fact>
-    Public Sub ManyShallowRowsAreSplitBy45()
+    Public Sub ManyShallowRowsArePagedAsTheTableSteps()
         Dim f = Opened(SheetFile(Folder(), "S01.SWD", Rows(50, 0.2F)))
         f.ChkNchi.Checked = False : f.RBtnKokko.Checked = True
         Dim seen = Pages(f, Sub() f.TsbDatasheet.PerformClick(), ClosePreview)
         Assert.Equal(2, MaxPage)
         Assert.Equal(49, LpNO(2))
         Assert.Equal(2, seen.Count)
+        ' 90 rows: pages list rows 0 to 44, 44 to 88 and 88 to 89.
+        f = Opened(SheetFile(Folder(), "S02.SWD", Rows(90, 0.1F)))
+        seen = Pages(f, Sub() f.TsbDatasheet.PerformClick(), ClosePreview)
+        Assert.Equal(3, MaxPage)
+        Assert.Equal(3, seen.Count)
     End Sub
 
     <Fact>
@@ -64,7 +69,12 @@ Public Class PrintTests
         Dim f = Main()
         Dim dir = Folder()
         Dim deep = SheetFile(dir, "D01.SWD", Rows(55, 0.25F)), small = SheetFile(dir, "S02.SWD", Rows(4, 0.25F))
+        ' The first file is deleted and chosen again, so it comes last.
         Dim seen = Pages(f, Sub() f.MsSeqPrint.PerformClick(),
+                         Sub(w)
+                             CType(w, FrmSeqPrint).BtnFSelect.PerformClick()
+                             CType(w, FrmSeqPrint).BtnDel.PerformClick()
+                         End Sub, Choose("""" & small & """ """ & deep & """"),
                          Sub(w)
                              Dim s = CType(w, FrmSeqPrint)
                              s.BtnFSelect.PerformClick()
@@ -73,7 +83,7 @@ Public Class PrintTests
                              s.ChkPreView.Checked = False
                              s.BtnSeqPrint.PerformClick()
                              s.BtnClose.PerformClick()
-                         End Sub, Choose("""" & deep & """ """ & small & """"), ClosePreview)
+                         End Sub, Choose(small), ClosePreview)
         Assert.Equal({"D01.SWD 0 True preview", "D01.SWD 0 True preview", "S02.SWD 0 False preview",
                       "D01.SWD 0 True", "D01.SWD 0 True", "S02.SWD 0 False"}, seen)
         Assert.Equal(0, SPi)
