@@ -58,14 +58,20 @@ Public Class DialogTests
         Assert.Equal(2, GraphSel)
     End Sub
 
-    Private Shared Function Dxf(nchi As Short) As String
+    ''' <summary>The main window with a three-row sheet typed in, as DXFファイル作成 needs it.</summary>
+    Private Shared Function DxfSheet() As SwedenMain
         Dim f = Main()
         f.CustomDataGridView1.Rows.Clear()
         f.CustomDataGridView1.Rows.Add(1000.0F, 10.0F, 0.25F, "1", "")
         f.CustomDataGridView1.Rows.Add(1000.0F, 20.0F, 0.5F, "2", "")
         f.CustomDataGridView1.Rows.Add(750.0F, 0.0F, 0.75F, "3", "")
-        f.ChkNchi.Checked = (nchi = 1)
         N1 = 3
+        Return f
+    End Function
+
+    Private Shared Function Dxf(nchi As Short) As String
+        Dim f = DxfSheet()
+        f.ChkNchi.Checked = (nchi = 1)
         Dim name = Path.Combine(Folder(), "A01.DXF")
         ' A cancelled save dialog first, then the file.
         Answering(Sub() f.TSDXF.PerformClick(), Sub(w) CType(w, FrmSwdDXF).BtnMakeDXF.PerformClick(), Press("Cancel"),
@@ -87,8 +93,7 @@ Public Class DialogTests
 
     <Fact>
     Public Sub DxfSettingsSurviveSwddxfIniAndDefaultsComeBack()
-        Dim f = Main()
-        N1 = 3
+        Dim f = DxfSheet()
         Dim ini = Path.Combine(Sweden1.My.MyProject.Application.Info.DirectoryPath, "SWDDXF.INI")
         Dim left As String = ""
         Try
