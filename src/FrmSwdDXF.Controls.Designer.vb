@@ -1,6 +1,70 @@
 Partial Class FrmSwdDXF
     Inherits System.Windows.Forms.Form
 
+    Friend WithEvents BtnCancel As Button
+    Friend WithEvents BtnMakeDXF As Button
+    Friend WithEvents Label1 As Label
+    Friend WithEvents CmbScale As ComboBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents TxbHoseichi As TextBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents TxbKijunX As TextBox
+    Friend WithEvents Label4 As Label
+    Friend WithEvents TxbKijunY As TextBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents TxbClmWid As TextBox
+    Friend WithEvents Label7 As Label
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents ChkNrev As CheckBox
+    Friend WithEvents ChkSWrev As CheckBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents TxbNOfSet As TextBox
+    Friend WithEvents TxbSwOfSet As TextBox
+    Friend WithEvents Label15 As Label
+    Friend WithEvents Label14 As Label
+    Friend WithEvents Label8 As Label
+    Friend WithEvents Label9 As Label
+    Friend WithEvents TxbFlgDeg As TextBox
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents Label24 As Label
+    Friend WithEvents Label23 As Label
+    Friend WithEvents Label30 As Label
+    Friend WithEvents Label27 As Label
+    Friend WithEvents Label26 As Label
+    Friend WithEvents Label25 As Label
+    Friend WithEvents Label22 As Label
+    Friend WithEvents Label29 As Label
+    Friend WithEvents Label28 As Label
+    Friend WithEvents Label21 As Label
+    Friend WithEvents Label20 As Label
+    Friend WithEvents Label19 As Label
+    Friend WithEvents Label18 As Label
+    Friend WithEvents Label17 As Label
+    Friend WithEvents Label16 As Label
+    Friend WithEvents TxbLayClm As TextBox
+    Friend WithEvents CmbLcolClm As ComboBox
+    Friend WithEvents CmbLtypClm As ComboBox
+    Friend WithEvents TxbLwidClm As TextBox
+    Friend WithEvents TxbNPt As TextBox
+    Friend WithEvents TxbLwidNFig As TextBox
+    Friend WithEvents TxbLwidNTxt As TextBox
+    Friend WithEvents TxbLwidNWaku As TextBox
+    Friend WithEvents Label41 As Label
+    Friend WithEvents Label40 As Label
+    Friend WithEvents Label39 As Label
+    Friend WithEvents Label38 As Label
+    Friend WithEvents Label37 As Label
+    Friend WithEvents Label36 As Label
+    Friend WithEvents Label35 As Label
+    Friend WithEvents Label34 As Label
+    Friend WithEvents Label33 As Label
+    Friend WithEvents Label32 As Label
+    Friend WithEvents Label31 As Label
+    Friend WithEvents TxbLwidSwFig As TextBox
+    Friend WithEvents TxbLwidSwTxt As TextBox
+    Friend WithEvents TxbLwidSwWaku As TextBox
+    Friend WithEvents TxbLwidGrav As TextBox
+
     Friend WithEvents TxbLwidSand As TextBox
     Friend WithEvents TxbLwidClay As TextBox
     Friend WithEvents TxbLayNFig As TextBox
