@@ -447,9 +447,6 @@ Public Class FrmOption
 #End Region
 
 #Region "小数点桁のテキストの処理"
-    Private Sub TxbKeta_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxbKeta.TextChanged
-
-    End Sub
     ''' <summary>
     ''' Any value other than 0 or 2 becomes 1, including blank, 1, 5, -1 and numbers beyond the Short
     ''' range. The value is rounded first, as CShort does, so "0.4" stays 0 and "2.4" stays 2.

@@ -1,5 +1,4 @@
 Partial Class FrmSwdDXF
-    Inherits System.Windows.Forms.Form
 
     Friend WithEvents BtnCancel As Button
     Friend WithEvents BtnMakeDXF As Button

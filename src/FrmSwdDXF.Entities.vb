@@ -1,5 +1,4 @@
 Partial Public Class FrmSwdDXF
-    Inherits Form
 
     Private Sub DxfDataToForm()
         CmbScale.Text = "1/" & DxfScl.ToString("0")

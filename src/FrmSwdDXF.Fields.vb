@@ -1,5 +1,4 @@
 Partial Public Class FrmSwdDXF
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Enter moves focus along a fixed chain: this box, then the check box, then the scale list.

@@ -1,9 +1,7 @@
 Option Strict Off
 Option Explicit On
 Imports VB = Microsoft.VisualBasic
-Imports System
 Partial Public Class FrmSwdDXF
-    Inherits System.Windows.Forms.Form
 #Region " DXF出力 "
     ''' <summary>
     ''' Appends one TEXT entity to Entity1 as alternating group-code and value lines, continuing

@@ -1,10 +1,7 @@
 Option Explicit On
-Imports System.ComponentModel
-Imports System.Math
 Imports System.IO
 
 Partial Public Class FrmSwdDXF
-    Inherits System.Windows.Forms.Form
 
     Private Sub FrmSwdDXF_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim i, j As Integer
@@ -75,9 +72,6 @@ Partial Public Class FrmSwdDXF
             AddHandler MojiSzBox(i).KeyPress, AddressOf MojiSzBox_KeyPress
             AddHandler MojiSzBox(i).Leave, AddressOf MojiSzBox_Leave
         Next i
-        SenTxt(0) = "0実線"
-        SenTxt(1) = "1破線"
-        SenTxt(2) = "2点線"
 
         ' Index 0 is left empty because the list starts at 1. The leading digit of each entry is
         ' the colour number that DxfDataToMem reads back with Substring(0, 1), so only
@@ -153,8 +147,6 @@ Partial Public Class FrmSwdDXF
         DxfHenkou = 0
         HandleNum = 0
 
-    End Sub
-    Private Sub FrmSwdDXF_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
     End Sub
     Private Sub LayerBox_KeyPress(sender As Object, e As KeyPressEventArgs)
         Dim k As Integer

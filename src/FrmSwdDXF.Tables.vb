@@ -1,9 +1,4 @@
-Imports System.Drawing
-Imports System.Windows.Forms
-Imports System.Math
-
 Partial Public Class FrmSwdDXF
-    Inherits System.Windows.Forms.Form
 
 
 #Region " Windows フォーム デザイナで生成されたコード "
@@ -45,10 +40,8 @@ Partial Public Class FrmSwdDXF
     ''' dxfColor has 11, indices 0 to 10.
     ''' </summary>
     Dim dxfColor(10) As String
-    Dim LayerTxt(10) As String
     Dim LTypeTxt(5) As String
     Dim LTypeName(5) As String
-    Dim SenTxt(5) As String
 
     Dim dxfLayer(10) As String      'レイヤー
     Dim dxfLType(10) As Short       '線種
@@ -65,9 +58,6 @@ Partial Public Class FrmSwdDXF
     Dim Tbls(10) As Short           '変化点
     Dim Etty(10) As Short
 
-    Dim dxfMark(10) As String       'マーキング
-    Dim dxfCSize(10) As Single      '円の大きさ
-    Dim dxfSakuzu(10) As Short      '削図
     Dim dxMojiSz(6) As Single       '文字の大きさ
 
     ''' <summary>
@@ -76,6 +66,4 @@ Partial Public Class FrmSwdDXF
     Dim dxX(1000) As Single
     Dim dxY(1000) As Single
     Dim dxfLinePat(4) As String     '線種の設定2010/09/13
-    Dim cx(10) As Single
-    Dim cy(10) As Single
 End Class

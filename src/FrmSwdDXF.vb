@@ -1,6 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class FrmSwdDXF
-    Inherits System.Windows.Forms.Form
 
     'Windows フォーム デザイナーで必要です。
     Private components As System.ComponentModel.IContainer

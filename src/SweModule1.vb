@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports Sweden1.SweModule1
 Module SweModule1
 
     '■■■GTDファイルの読み込み

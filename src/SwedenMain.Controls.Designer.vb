@@ -1,5 +1,4 @@
 Partial Class SwedenMain
-    Inherits System.Windows.Forms.Form
 
     Friend WithEvents Label1 As Label
     Friend WithEvents TxbChosamei As TextBox

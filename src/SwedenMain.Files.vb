@@ -1,5 +1,4 @@
 Partial Public Class SwedenMain
-    Inherits System.Windows.Forms.Form
 
     Private Sub CmdReaddata()
         Dim Body As String

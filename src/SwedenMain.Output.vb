@@ -1,5 +1,4 @@
 Partial Public Class SwedenMain
-    Inherits System.Windows.Forms.Form
 
     Sub CmdDataSheet()
         Siyouban = 0   ' 試験成果シートに試験機番号を入れない。0=なし 1=入れる

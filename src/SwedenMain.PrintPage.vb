@@ -2,8 +2,6 @@ Imports System.IO
 
 Partial Public Class SwedenMain
 
-    Inherits System.Windows.Forms.Form
-
     Public Sub PrintDataSheet1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDataSheet1.PrintPage
 
         Dim FontScl As Single
@@ -13,9 +11,7 @@ Partial Public Class SwedenMain
         Dim LinSpace As Single
         Dim DotPi As Single
         Dim Tntxt, Tntxt2 As String
-        Dim StartPage As Short
         Dim OutType As Short
-        Dim OutN As Integer
         Dim Dp(20) As Integer
         Dim qtext(10) As String
         Dim TbW1, TbW2 As Single
@@ -25,9 +21,8 @@ Partial Public Class SwedenMain
         Dim GapX(3) As Single
         Dim Qatext As String
 
-        Dim sf As New StringFormat(), sfh As New StringFormat()
+        Dim sf As New StringFormat()
         sf.FormatFlags = StringFormatFlags.MeasureTrailingSpaces
-        sfh.FormatFlags = StringFormatFlags.DirectionVertical
 
         ' Runs at the first page of each file in a sequence print. If the file is missing, nothing
         ' is read, and the page is laid out from the data already held. Outside sequence printing
@@ -102,7 +97,6 @@ Partial Public Class SwedenMain
         Dim g As Graphics = e.Graphics
 
         '図面スケールの設定
-        StartPage = 0
         '－－－－－－－－－（測定値、換算値のみの用紙）－－－－－－－－－－
         VwfnScl = 1 / 0.254 '倍率（固定値）
         ' 1 / 0.254 converts millimetres into the print unit of 1/100 inch, about 3.94 units per
@@ -132,8 +126,6 @@ Partial Public Class SwedenMain
         ' Bit flags: 1 for N-values, 2 for qu, 4 for qa. Example: N-values with qa gives 5. Every
         ' Select Case on OutType below depends on this numbering.
         OutType = CShort((flgNchi * 1) + (flgQu * 2) + (flgQa * 4))
-
-        OutN = flgNchi + flgQu + flgQa
 
         '表１部分
         Jichin = 0
@@ -192,22 +184,17 @@ Partial Public Class SwedenMain
         'テキストのセット
         PrintTxtSet()
 
-        Dim fnt20 As Font = New Font("ＭＳ 明朝", 20)
         Dim fnt7 As Font = New Font("ＭＳ ゴシック", 7)
         Dim fnt8 As Font = New Font("ＭＳ ゴシック", 8)
         Dim fnt9 As Font = New Font("ＭＳ ゴシック", 9)
         Dim fnt5 As Font = New Font("ＭＳ Ｐ明朝", 5)
         Dim fnt7P As Font = New Font("ＭＳ Ｐ明朝", 7)
         Dim fnt7Pi As Font = New Font("ＭＳ Ｐ明朝", 7, FontStyle.Italic)
-        Dim fnt8Pi As Font = New Font("ＭＳ Ｐ明朝", 8)
         Dim fnt9N As Font = New Font("ＭＳ 明朝", 9)
         Dim fnt10N As Font = New Font("ＭＳ 明朝", 10.5)
-        Dim fnt10G As Font = New Font("ＭＳ ゴシック", 10.5)
         Dim fnt12P As Font = New Font("ＭＳ Ｐ明朝", 12)
-        Dim fnt12G As Font = New Font("ＭＳ ゴシック", 12)
         Dim fnt14 As Font = New Font("ＭＳ 明朝", 14)
         Dim fntN As Font = New Font("ＭＳ ゴシック", 10.5)
-        Dim fntPi As Font = New Font("ＭＳ Ｐ明朝", 7, FontStyle.Italic)
 
         '[ペン作成]
         PLWid2(1) = 0.1 : PLWid2(2) = 0.15 : PLWid2(3) = 0.25 : PLWid2(4) = 0.35 : PLWid2(5) = 0.5
@@ -216,16 +203,12 @@ Partial Public Class SwedenMain
         GCol(3) = 12
 
         '罫線用
-        Dim pn As Pen = New Pen(Color.Black, PLWid2(1) * DymX)
         Dim pn1t As Pen = New Pen(Color.Black, PLWid2(1) * DymX)
         Dim pn2t As Pen = New Pen(Color.Black, PLWid2(2) * DymX)
-        Dim pn25t As Pen = New Pen(Color.Black, 0.2 * DymX)
         Dim pn3t As Pen = New Pen(Color.Black, PLWid2(3) * DymX)
         Dim pn4t As Pen = New Pen(Color.Black, PLWid2(4) * DymX)
-        Dim pn5t As Pen = New Pen(Color.Black, PLWid2(5) * DymX)
         Dim pn1tG As Pen = New Pen(Color.Black, 0.1 * DymX)
         Dim pn2tG As Pen = New Pen(Color.Black, 0.2 * DymX)
-        Dim pn2tR As Pen = New Pen(Color.Red, 0.2 * DymX)
         Dim pn1tRp As Pen = New Pen(Color.Red, 0.1 * DymX)
         Dim pn4 As Pen = New Pen(Color.Black, PLWid2(4) * DymX)
 
@@ -1441,32 +1424,23 @@ Partial Public Class SwedenMain
         ' Closes the soil column at the bottom of the last drawn interval.
         g.DrawLine(pn2t, (cx(50) * DymX), ((cy(5) + gdcm) * DymY), (cx(28) * DymX), ((cy(5) + gdcm) * DymY))
 
-        fnt20.Dispose()
         fnt7.Dispose()
         fnt8.Dispose()
         fnt9.Dispose()
         fnt5.Dispose()
         fnt7P.Dispose()
         fnt7Pi.Dispose()
-        fnt8Pi.Dispose()
         fnt9N.Dispose()
         fnt10N.Dispose()
-        fnt10G.Dispose()
         fnt12P.Dispose()
-        fnt12G.Dispose()
         fnt14.Dispose()
-        fntPi.Dispose()
         fntN.Dispose()
-        pn.Dispose()
         pn1t.Dispose()
         pn2t.Dispose()
-        pn25t.Dispose()
         pn3t.Dispose()
         pn4t.Dispose()
-        pn5t.Dispose()
         pn1tG.Dispose()
         pn2tG.Dispose()
-        pn2tR.Dispose()
         pn1tRp.Dispose()
         pn4.Dispose()
         pn1tR.Dispose()

@@ -1,15 +1,4 @@
 Partial Public Class SwedenMain
-    Inherits System.Windows.Forms.Form
-
-#Region " Windows フォーム デザイナで生成されたコード "
-
-#End Region
-
-
-#Region "  Variables  "
-
-#End Region
-
 
 #Region "  Functions  "
 
@@ -145,8 +134,6 @@ Partial Public Class SwedenMain
     End Sub
 
     Public Sub OptionInit()
-        Dim i As Integer
-
         IntKeta = 1
         RoundMeth = 0
         HyojiCalc = 0

@@ -1,7 +1,6 @@
 Imports System.ComponentModel
 
 Partial Public Class SwedenMain
-    Inherits System.Windows.Forms.Form
 
     Private Soil(5) As String
     Private KaiPage(10) As Integer

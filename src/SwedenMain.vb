@@ -5,7 +5,6 @@ Imports System.ComponentModel
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class SwedenMain
-    Inherits System.Windows.Forms.Form
 
     Private Grid1NowRow As Integer
     Private ans As String
