@@ -187,12 +187,12 @@ Public Class FrmOption
 #Region "カラー変更ボタン"
     Private Sub BtnClayColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnClayColor.Click
 
-        Dim ClmColCange As DialogResult
+        Dim dlgRes As DialogResult
 
         ' Sharing CustomCol keeps custom swatches added in one picker visible in the next.
         ClmColDialog1.CustomColors = CustomCol
-        ClmColCange = ClmColDialog1.ShowDialog()
-        If ClmColCange = Windows.Forms.DialogResult.OK Then
+        dlgRes = ClmColDialog1.ShowDialog()
+        If dlgRes = Windows.Forms.DialogResult.OK Then
             ' Only tpRGB changes here. ClmRGB is written by SetToMem when OK or save is used.
             tpRGB(1, 0) = ClmColDialog1.Color.R
             tpRGB(1, 1) = ClmColDialog1.Color.G
@@ -206,11 +206,11 @@ Public Class FrmOption
 
     Private Sub BtnSandColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSandColor.Click
 
-        Dim ClmColCange As DialogResult
+        Dim dlgRes As DialogResult
 
         ClmColDialog1.CustomColors = CustomCol
-        ClmColCange = ClmColDialog1.ShowDialog()
-        If ClmColCange = Windows.Forms.DialogResult.OK Then
+        dlgRes = ClmColDialog1.ShowDialog()
+        If dlgRes = Windows.Forms.DialogResult.OK Then
             tpRGB(2, 0) = ClmColDialog1.Color.R
             tpRGB(2, 1) = ClmColDialog1.Color.G
             tpRGB(2, 2) = ClmColDialog1.Color.B
@@ -223,11 +223,11 @@ Public Class FrmOption
 
     Private Sub BtnGravColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnGravColor.Click
 
-        Dim ClmColCange As DialogResult
+        Dim dlgRes As DialogResult
 
         ClmColDialog1.CustomColors = CustomCol
-        ClmColCange = ClmColDialog1.ShowDialog()
-        If ClmColCange = Windows.Forms.DialogResult.OK Then
+        dlgRes = ClmColDialog1.ShowDialog()
+        If dlgRes = Windows.Forms.DialogResult.OK Then
             tpRGB(3, 0) = ClmColDialog1.Color.R
             tpRGB(3, 1) = ClmColDialog1.Color.G
             tpRGB(3, 2) = ClmColDialog1.Color.B
@@ -243,11 +243,11 @@ Public Class FrmOption
 #Region "ＢＣ変更ボタン"
     Private Sub BtnWswBC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnWswBC.Click
 
-        Dim ClmColCange As DialogResult
+        Dim dlgRes As DialogResult
 
         ClmColDialog1.CustomColors = CustomCol
-        ClmColCange = ClmColDialog1.ShowDialog()
-        If ClmColCange = Windows.Forms.DialogResult.OK Then
+        dlgRes = ClmColDialog1.ShowDialog()
+        If dlgRes = Windows.Forms.DialogResult.OK Then
             tpRGB(4, 0) = ClmColDialog1.Color.R
             tpRGB(4, 1) = ClmColDialog1.Color.G
             tpRGB(4, 2) = ClmColDialog1.Color.B
@@ -260,11 +260,11 @@ Public Class FrmOption
 
     Private Sub BtnNswBC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnNswBC.Click
 
-        Dim ClmColCange As DialogResult
+        Dim dlgRes As DialogResult
 
         ClmColDialog1.CustomColors = CustomCol
-        ClmColCange = ClmColDialog1.ShowDialog()
-        If ClmColCange = Windows.Forms.DialogResult.OK Then
+        dlgRes = ClmColDialog1.ShowDialog()
+        If dlgRes = Windows.Forms.DialogResult.OK Then
             tpRGB(5, 0) = ClmColDialog1.Color.R
             tpRGB(5, 1) = ClmColDialog1.Color.G
             tpRGB(5, 2) = ClmColDialog1.Color.B
@@ -469,7 +469,7 @@ Public Class FrmOption
 
         ' Enter moves focus to the checked rounding button, which also fires Leave and normalises
         ' the digit count.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             If RBtn5up.Checked = True Then
                 RBtn5up.Focus()
             Else

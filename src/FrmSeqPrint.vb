@@ -247,7 +247,6 @@ Public Class FrmSeqPrint
 
         flgSeqPri = 0
         TxbInfo.Text = "　　　印刷待機中　ファイルを選択して、連続印刷ボタンを押してください。"
-        Return
 
     End Sub
 

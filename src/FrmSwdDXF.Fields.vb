@@ -4,7 +4,7 @@ Partial Public Class FrmSwdDXF
     ''' Enter moves focus along a fixed chain: this box, then the check box, then the scale list.
     ''' </summary>
     Private Sub TxbNwidth_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxbNwidth.KeyPress
-        If e.KeyChar = ChrW(13) Then ChkNvalue.Focus()
+        If e.KeyChar = vbCr Then ChkNvalue.Focus()
     End Sub
 
     Private Sub ChkNvalue_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkNvalue.CheckedChanged
@@ -12,7 +12,7 @@ Partial Public Class FrmSwdDXF
     End Sub
 
     Private Sub ChkNvalue_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ChkNvalue.KeyPress
-        If e.KeyChar = ChrW(13) Then CmbScale.Focus()   '改行（キーボードから）
+        If e.KeyChar = vbCr Then CmbScale.Focus()   '改行（キーボードから）
     End Sub
 
     Private Sub TxbDotPich_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxbDotPich.TextChanged
@@ -34,7 +34,7 @@ Partial Public Class FrmSwdDXF
     End Sub
 
     Private Sub TxbDotPich_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxbDotPich.KeyPress
-        If e.KeyChar = ChrW(13) Then TxbMjSz0.Focus()   '改行（キーボードから）
+        If e.KeyChar = vbCr Then TxbMjSz0.Focus()   '改行（キーボードから）
     End Sub
 
     Private Sub TxbTxtWid_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxbTxtWid.TextChanged
@@ -46,15 +46,15 @@ Partial Public Class FrmSwdDXF
     ''' </summary>
     Private Sub TxbTxtWid_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxbTxtWid.Leave
         ' 文字幅 のエラー処理
-        Dim Nwid As Single
-        If Not Single.TryParse(TxbTxtWid.Text, Nwid) Then
-            Nwid = 1
+        Dim TxtWid As Single
+        If Not Single.TryParse(TxbTxtWid.Text, TxtWid) Then
+            TxtWid = 1
         End If
-        TxbTxtWid.Text = Format(Nwid, "0.00")
+        TxbTxtWid.Text = Format(TxtWid, "0.00")
     End Sub
 
     Private Sub TxbTxtWid_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxbTxtWid.KeyPress
-        If e.KeyChar = ChrW(13) Then TxbLayClm.Focus()   '改行（キーボードから）
+        If e.KeyChar = vbCr Then TxbLayClm.Focus()   '改行（キーボードから）
     End Sub
 
 End Class

@@ -350,7 +350,7 @@ dxTextEx:
     ''' maximum, divisions, width.
     ''' </summary>
     Private Sub CmbScale_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles CmbScale.KeyPress
-        If eventArgs.KeyChar = Chr(13) Then TxbHoseichi.Focus()
+        If eventArgs.KeyChar = vbCr Then TxbHoseichi.Focus()
     End Sub
     '
     Private Sub TxbHoseichi_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbHoseichi.TextChanged
@@ -366,7 +366,7 @@ dxTextEx:
         TxbHoseichi.Text = Format(numWk, "0.000")
     End Sub
     Private Sub TxbHoseichi_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbHoseichi.KeyPress
-        If eventArgs.KeyChar = Chr(13) Then TxbKijunX.Focus()
+        If eventArgs.KeyChar = vbCr Then TxbKijunX.Focus()
     End Sub
     '
     Private Sub TxbKijunX_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbKijunX.TextChanged
@@ -379,7 +379,7 @@ dxTextEx:
         TxbKijunX.Text = Format(numWk, "0.0")
     End Sub
     Private Sub TxbKijunX_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbKijunX.KeyPress
-        If eventArgs.KeyChar = Chr(13) Then TxbKijunY.Focus()
+        If eventArgs.KeyChar = vbCr Then TxbKijunY.Focus()
     End Sub
     '
     Private Sub TxbKijunY_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbKijunY.TextChanged
@@ -392,7 +392,7 @@ dxTextEx:
         TxbKijunY.Text = Format(numWk, "0.0")
     End Sub
     Private Sub TxbKijunY_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbKijunY.KeyPress
-        If eventArgs.KeyChar = Chr(13) Then TxbClmWid.Focus()
+        If eventArgs.KeyChar = vbCr Then TxbClmWid.Focus()
     End Sub
     '
     Private Sub TxbClmWid_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbClmWid.TextChanged
@@ -405,7 +405,7 @@ dxTextEx:
         TxbClmWid.Text = Format(numWk, "0.0")
     End Sub
     Private Sub TxbClmWid_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbClmWid.KeyPress
-        If eventArgs.KeyChar = Chr(13) Then TxbFlgDeg.Focus()
+        If eventArgs.KeyChar = vbCr Then TxbFlgDeg.Focus()
     End Sub
     '
     Private Sub TxbFlgDeg_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbFlgDeg.TextChanged
@@ -418,7 +418,7 @@ dxTextEx:
         TxbFlgDeg.Text = Format(numWk, "0.0")
     End Sub
     Private Sub TxbFlgDeg_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbFlgDeg.KeyPress
-        If eventArgs.KeyChar = Chr(13) Then TxbSwOfSet.Focus()
+        If eventArgs.KeyChar = vbCr Then TxbSwOfSet.Focus()
     End Sub
     '
     Private Sub TxbSwOfSet_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbSwOfSet.TextChanged
@@ -431,7 +431,7 @@ dxTextEx:
         TxbSwOfSet.Text = Format(numWk, "0.0")
     End Sub
     Private Sub TxbSwOfSet_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbSwOfSet.KeyPress
-        If eventArgs.KeyChar = Chr(13) Then ChkSWrev.Focus()
+        If eventArgs.KeyChar = vbCr Then ChkSWrev.Focus()
     End Sub
     '
     Private Sub ChkSWrev_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ChkSWrev.CheckedChanged
@@ -439,7 +439,7 @@ dxTextEx:
         DxfHenkou = 1
     End Sub
     Private Sub ChkSWrev_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles ChkSWrev.KeyPress
-        If eventArgs.KeyChar = Chr(13) Then TxbWwsw.Focus()
+        If eventArgs.KeyChar = vbCr Then TxbWwsw.Focus()
     End Sub
     '
     Private Sub TxbWwsw_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbWwsw.TextChanged
@@ -452,7 +452,7 @@ dxTextEx:
         TxbWwsw.Text = Format(numWk, "0.0")
     End Sub
     Private Sub TxbWwsw_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbWwsw.KeyPress
-        If eventArgs.KeyChar = Chr(13) Then TxbWnsw1.Focus()
+        If eventArgs.KeyChar = vbCr Then TxbWnsw1.Focus()
     End Sub
     '
     Private Sub TxbWnsw1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbWnsw1.TextChanged
@@ -465,7 +465,7 @@ dxTextEx:
         TxbWnsw1.Text = Format(numWk, "0.0")
     End Sub
     Private Sub TxbWnsw1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbWnsw1.KeyPress
-        If eventArgs.KeyChar = Chr(13) Then TxbWnsw2.Focus()
+        If eventArgs.KeyChar = vbCr Then TxbWnsw2.Focus()
     End Sub
     '
     Private Sub TxbWnsw2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbWnsw2.TextChanged
@@ -478,7 +478,7 @@ dxTextEx:
         TxbWnsw2.Text = Format(numWk, "0.0")
     End Sub
     Private Sub TxbWnsw2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbWnsw2.KeyPress
-        If eventArgs.KeyChar = Chr(13) Then TxbNOfSet.Focus()
+        If eventArgs.KeyChar = vbCr Then TxbNOfSet.Focus()
     End Sub
     '
     Private Sub TxbNOfSet_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbNOfSet.TextChanged
@@ -491,7 +491,7 @@ dxTextEx:
         TxbNOfSet.Text = Format(numWk, "0.0")
     End Sub
     Private Sub TxbNOfSet_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbNOfSet.KeyPress
-        If eventArgs.KeyChar = Chr(13) Then ChkNrev.Focus()
+        If eventArgs.KeyChar = vbCr Then ChkNrev.Focus()
     End Sub
     '
     Private Sub ChkNrev_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ChkNrev.CheckedChanged
@@ -499,7 +499,7 @@ dxTextEx:
         DxfHenkou = 1
     End Sub
     Private Sub ChkNrev_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles ChkNrev.KeyPress
-        If eventArgs.KeyChar = Chr(13) Then TxbNmax.Focus()
+        If eventArgs.KeyChar = vbCr Then TxbNmax.Focus()
     End Sub
     '
     Private Sub TxbNmax_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbNmax.TextChanged
@@ -514,7 +514,7 @@ dxTextEx:
         TxbNmax.Text = Format(numWk, "0")
     End Sub
     Private Sub TxbNmax_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbNmax.KeyPress
-        If eventArgs.KeyChar = Chr(13) Then TxbNdiv.Focus()
+        If eventArgs.KeyChar = vbCr Then TxbNdiv.Focus()
     End Sub
     '
     Private Sub TxbNdiv_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbNdiv.TextChanged
@@ -527,7 +527,7 @@ dxTextEx:
         TxbNdiv.Text = Format(numWk, "0")
     End Sub
     Private Sub TxbNdiv_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxbNdiv.KeyPress
-        If eventArgs.KeyChar = Chr(13) Then TxbNwidth.Focus()
+        If eventArgs.KeyChar = vbCr Then TxbNwidth.Focus()
     End Sub
     '
     Private Sub TxbNwidth_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxbNwidth.TextChanged

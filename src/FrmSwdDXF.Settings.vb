@@ -261,14 +261,14 @@ Partial Public Class FrmSwdDXF
 
     Private Sub BtnMakeDXF_Click(sender As Object, e As EventArgs) Handles BtnMakeDXF.Click
         Dim msgTxt As String
-        Dim selectionProperly As DialogResult
+        Dim dlgRes As DialogResult
         CancelFlg = 0   ' 次の動作を実効ありとする
         With SaveDxfDialog1
             .FileName = Bangou
             .Filter = "DXFファイル(* .DXF)|*.DXF|すべてのファイル (*.*)|*.*"
             .FilterIndex = 1
-            selectionProperly = .ShowDialog()
-            If selectionProperly = DialogResult.OK Then DxfName = .FileName Else CancelFlg = 1
+            dlgRes = .ShowDialog()
+            If dlgRes = DialogResult.OK Then DxfName = .FileName Else CancelFlg = 1
         End With
         If CancelFlg = 1 Then Exit Sub
 
@@ -287,12 +287,12 @@ Partial Public Class FrmSwdDXF
     End Sub
 
     Private Sub BtnCancel_Click(sender As Object, e As EventArgs) Handles BtnCancel.Click
-        Dim ans As String
+        Dim msgTxt As String
         ' The prompt appears only when a setting changed. Cancel keeps the dialog open, and No
         ' closes it without saving.
         If DxfHenkou = 1 Then
-            ans = "設定値が変更されています。" & vbCrLf & vbCrLf & "変更を保存しますか。"
-            Select Case MessageBox.Show(ans, "スウェーデンＤＸＦ作成", MessageBoxButtons.YesNoCancel,
+            msgTxt = "設定値が変更されています。" & vbCrLf & vbCrLf & "変更を保存しますか。"
+            Select Case MessageBox.Show(msgTxt, "スウェーデンＤＸＦ作成", MessageBoxButtons.YesNoCancel,
                                         MessageBoxIcon.Warning)
                 Case DialogResult.Yes
                     DxfIniSave()

@@ -344,12 +344,12 @@ Module SweModule1
             End If
 
             Select Case Swkiji(0, A)
-                Case CStr(1)
+                Case "1"
                     ' Soil class "1" gives N = 0.003·Wsw + 0.05·Nsw, and class "2" or "3" gives
                     ' 0.002·Wsw + 0.067·Nsw. For example, Wsw 1000 and Nsw 40 give 5.0 for class
                     ' 1.
                     Swdata(5, A) = 0.003 * Swdata(0, A) + 0.05 * Swdata(4, A)
-                Case CStr(2), CStr(3)
+                Case "2", "3"
                     Swdata(5, A) = 0.002 * Swdata(0, A) + 0.067 * Swdata(4, A)
                 Case Else
                     Swdata(5, A) = 0

@@ -16,7 +16,7 @@ Partial Public Class SwedenMain
         Dim qtext(10) As String
         Dim TbW1, TbW2 As Single
         Dim pgX1, pgX2, pgX3, pgY2, pgX3A, pgY2A, pgCm, gdcm, fw As Single
-        Dim BlackColType As Integer
+        Dim BackColSum As Integer
         Dim Texth(5) As Integer
         Dim GapX(3) As Single
         Dim Qatext As String
@@ -217,12 +217,12 @@ Partial Public Class SwedenMain
         pn1tG.Color = Color.FromArgb(128, 128, 128)
         pn2tG.Color = Color.FromArgb(128, 128, 128)
 
-        ' These pens take colour rows 4 and 5 of ClmRGB, the same rows as BlueBrush and RedBrush
-        ' below, so the coloured grid matches the background fill.
-        Dim pn1tR As Pen = New Pen(Color.FromArgb(ClmRGB(4, 0), ClmRGB(4, 1), ClmRGB(4, 2)), 0.1 * DymX)
-        Dim pn2tR2 As Pen = New Pen(Color.FromArgb(ClmRGB(4, 0), ClmRGB(4, 1), ClmRGB(4, 2)), 0.2 * DymX)
-        Dim pn1tB As Pen = New Pen(Color.FromArgb(ClmRGB(5, 0), ClmRGB(5, 1), ClmRGB(5, 2)), 0.1 * DymX)
-        Dim pn2tB As Pen = New Pen(Color.FromArgb(ClmRGB(5, 0), ClmRGB(5, 1), ClmRGB(5, 2)), 0.2 * DymX)
+        ' These pens take colour rows 4 and 5 of ClmRGB, the same rows as WswBackBrush and
+        ' NswBackBrush below, so the coloured grid matches the background fill.
+        Dim pn1tWsw As Pen = New Pen(Color.FromArgb(ClmRGB(4, 0), ClmRGB(4, 1), ClmRGB(4, 2)), 0.1 * DymX)
+        Dim pn2tWsw As Pen = New Pen(Color.FromArgb(ClmRGB(4, 0), ClmRGB(4, 1), ClmRGB(4, 2)), 0.2 * DymX)
+        Dim pn1tNsw As Pen = New Pen(Color.FromArgb(ClmRGB(5, 0), ClmRGB(5, 1), ClmRGB(5, 2)), 0.1 * DymX)
+        Dim pn2tNsw As Pen = New Pen(Color.FromArgb(ClmRGB(5, 0), ClmRGB(5, 1), ClmRGB(5, 2)), 0.2 * DymX)
 
         ' Vertical placement rule used throughout: y = cell centre line minus 0.4 times the
         ' measured text height.
@@ -738,10 +738,10 @@ Partial Public Class SwedenMain
         If GraphSel = 1 Or GraphSel = 3 Then g.DrawLine(pn2t, (cx(29)) * DymX, (cy(4)) * DymY, (cx(29)) * DymX, (cy(4) + 6) * DymY)
 
         'ブラシの作成
-        Dim BlueBrush As SolidBrush = New SolidBrush(Color.FromArgb(ClmRGB(4, 0), ClmRGB(4, 1), ClmRGB(4, 2)))
-        Dim RedBrush As SolidBrush = New SolidBrush(Color.FromArgb(ClmRGB(5, 0), ClmRGB(5, 1), ClmRGB(5, 2)))
+        Dim WswBackBrush As SolidBrush = New SolidBrush(Color.FromArgb(ClmRGB(4, 0), ClmRGB(4, 1), ClmRGB(4, 2)))
+        Dim NswBackBrush As SolidBrush = New SolidBrush(Color.FromArgb(ClmRGB(5, 0), ClmRGB(5, 1), ClmRGB(5, 2)))
         '色付けの設定
-        BlackColType = CShort(ClmRGB(4, 0) + ClmRGB(4, 1) + ClmRGB(4, 2) + ClmRGB(5, 0) + ClmRGB(5, 1) + ClmRGB(5, 2))
+        BackColSum = ClmRGB(4, 0) + ClmRGB(4, 1) + ClmRGB(4, 2) + ClmRGB(5, 0) + ClmRGB(5, 1) + ClmRGB(5, 2)
         If pageCount = 1 Then
             pgCm = 0
         Else
@@ -968,9 +968,9 @@ Partial Public Class SwedenMain
 
 
         '－－－－－－－－－－－グラフ－－－－－－－－－－－－－－－－－－－－－－
-        If BlackColType < 1530 And GraphSel <> 2 Then
+        If BackColSum < 1530 And GraphSel <> 2 Then
 
-            ' BlackColType reaches 6 × 255 = 1530 only when both fill colours are white, and then
+            ' BackColSum reaches 6 × 255 = 1530 only when both fill colours are white, and then
             ' no fill is drawn. BackColType 0 fills each interval across the whole graph by
             ' whether column 1 is zero. 1 fills two fixed bands, and 3 fills up to the curve. 2
             ' draws no fill and colours the grid instead.
@@ -990,15 +990,15 @@ Partial Public Class SwedenMain
                         ' 13.25 m on page 2 lies 65 mm below cy(5).
                         gdcm = (Swdata(2, i) - (10 * (pageCount - 1))) * 20
                         If Swdata(1, i) = 0 Then    '網点
-                            g.FillRectangle(BlueBrush, (cx(28) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, ((cx(31) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
+                            g.FillRectangle(WswBackBrush, (cx(28) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, ((cx(31) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
                         Else
-                            g.FillRectangle(RedBrush, (cx(28) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, ((cx(31) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
+                            g.FillRectangle(NswBackBrush, (cx(28) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, ((cx(31) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
                         End If
                         pgCm = gdcm
                     Next
                 Case 1
-                    g.FillRectangle(BlueBrush, (cx(28) + 0.1F) * DymX, (cy(5)) * DymY, ((cx(29) - cx(28)) - 0.2F) * DymX, ((cy(6)) - (cy(5))) * DymY)
-                    g.FillRectangle(RedBrush, (cx(29) + 0.1F) * DymX, (cy(5)) * DymY, ((cx(31) - cx(29)) - 0.2F) * DymX, ((cy(6)) - (cy(5))) * DymY)
+                    g.FillRectangle(WswBackBrush, (cx(28) + 0.1F) * DymX, (cy(5)) * DymY, ((cx(29) - cx(28)) - 0.2F) * DymX, ((cy(6)) - (cy(5))) * DymY)
+                    g.FillRectangle(NswBackBrush, (cx(29) + 0.1F) * DymX, (cy(5)) * DymY, ((cx(31) - cx(29)) - 0.2F) * DymX, ((cy(6)) - (cy(5))) * DymY)
                 Case 3
                     If pageCount = 1 Then
                         pgCm = 0
@@ -1021,19 +1021,19 @@ Partial Public Class SwedenMain
                             Select Case Swdata(4, i)
                                 Case 0
                                     pgX2 = ((cx(29) - cx(28)) * Swdata(0, i)) / 1000
-                                    g.FillRectangle(BlueBrush, (cx(28) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, (pgX2 - 0.2F) * DymX, (gdcm - pgCm) * DymY)
+                                    g.FillRectangle(WswBackBrush, (cx(28) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, (pgX2 - 0.2F) * DymX, (gdcm - pgCm) * DymY)
                                 Case Is <= 100
                                     pgX2 = (cx(29) - cx(28)) + ((cx(30) - cx(29)) * Swdata(4, i)) / 100
-                                    g.FillRectangle(BlueBrush, (cx(28) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, ((cx(29) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
-                                    g.FillRectangle(RedBrush, (cx(29) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, (pgX2 - (cx(29) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
+                                    g.FillRectangle(WswBackBrush, (cx(28) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, ((cx(29) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
+                                    g.FillRectangle(NswBackBrush, (cx(29) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, (pgX2 - (cx(29) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
                                 Case Is > 800
                                     pgX2 = (cx(30) - cx(28)) + (cx(31) - cx(30)) + 0.2
-                                    g.FillRectangle(BlueBrush, (cx(28) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, ((cx(29) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
-                                    g.FillRectangle(RedBrush, (cx(29) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, (pgX2 - (cx(29) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
+                                    g.FillRectangle(WswBackBrush, (cx(28) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, ((cx(29) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
+                                    g.FillRectangle(NswBackBrush, (cx(29) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, (pgX2 - (cx(29) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
                                 Case Else
                                     pgX2 = cx(30) - cx(28) + ((cx(31) - cx(30)) * (Math.Log10(Swdata(4, i)) - Math.Log10(100))) / (Math.Log10(800) - Math.Log10(100))
-                                    g.FillRectangle(BlueBrush, (cx(28) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, ((cx(29) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
-                                    g.FillRectangle(RedBrush, (cx(29) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, (pgX2 - (cx(29) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
+                                    g.FillRectangle(WswBackBrush, (cx(28) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, ((cx(29) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
+                                    g.FillRectangle(NswBackBrush, (cx(29) + 0.1F) * DymX, (cy(5) + pgCm) * DymY, (pgX2 - (cx(29) - cx(28)) - 0.2F) * DymX, (gdcm - pgCm) * DymY)
                             End Select
                         End If
                         pgX1 = pgX2
@@ -1133,9 +1133,9 @@ Partial Public Class SwedenMain
                     FontScl = (cx(28) + ((cx(30) - cx(28)) * i / 40))
                     Select Case i
                         Case 0, 10
-                            g.DrawLine(pn2tR2, (FontScl * DymX), (cy(5) * DymY), (FontScl * DymX), (cy(6) * DymY))
+                            g.DrawLine(pn2tWsw, (FontScl * DymX), (cy(5) * DymY), (FontScl * DymX), (cy(6) * DymY))
                         Case Else
-                            g.DrawLine(pn1tR, (FontScl * DymX), (cy(5) * DymY), (FontScl * DymX), (cy(6) * DymY))
+                            g.DrawLine(pn1tWsw, (FontScl * DymX), (cy(5) * DymY), (FontScl * DymX), (cy(6) * DymY))
 
                     End Select
                 Next
@@ -1143,9 +1143,9 @@ Partial Public Class SwedenMain
                     FontScl = (cx(28) + ((cx(30) - cx(28)) * i / 40))
                     Select Case i
                         Case 20, 30, 40
-                            g.DrawLine(pn2tB, (FontScl * DymX), (cy(5) * DymY), (FontScl * DymX), (cy(6) * DymY))
+                            g.DrawLine(pn2tNsw, (FontScl * DymX), (cy(5) * DymY), (FontScl * DymX), (cy(6) * DymY))
                         Case Else
-                            g.DrawLine(pn1tB, (FontScl * DymX), (cy(5) * DymY), (FontScl * DymX), (cy(6) * DymY))
+                            g.DrawLine(pn1tNsw, (FontScl * DymX), (cy(5) * DymY), (FontScl * DymX), (cy(6) * DymY))
                     End Select
                 Next
 
@@ -1154,18 +1154,18 @@ Partial Public Class SwedenMain
                     FontScl = (cx(30) + ((cx(31) - cx(30)) * (Math.Log10(i) - Math.Log10(100)) / (Math.Log10(800) - Math.Log10(100))))
                     Select Case i
                         Case 150, 200, 250, 300
-                            g.DrawLine(pn2tB, (FontScl * DymX), (cy(5) * DymY), (FontScl * DymX), (cy(6) * DymY))
+                            g.DrawLine(pn2tNsw, (FontScl * DymX), (cy(5) * DymY), (FontScl * DymX), (cy(6) * DymY))
                         Case Else
-                            g.DrawLine(pn1tB, (FontScl * DymX), (cy(5) * DymY), (FontScl * DymX), (cy(6) * DymY))
+                            g.DrawLine(pn1tNsw, (FontScl * DymX), (cy(5) * DymY), (FontScl * DymX), (cy(6) * DymY))
                     End Select
                 Next
                 For i = 320 To 790 Step 20
                     FontScl = (cx(30) + ((cx(31) - cx(30)) * (Math.Log10(i) - Math.Log10(100)) / (Math.Log10(800) - Math.Log10(100))))
                     Select Case i
                         Case 400, 500, 600, 700, 800
-                            g.DrawLine(pn2tB, (FontScl * DymX), (cy(5) * DymY), (FontScl * DymX), (cy(6) * DymY))
+                            g.DrawLine(pn2tNsw, (FontScl * DymX), (cy(5) * DymY), (FontScl * DymX), (cy(6) * DymY))
                         Case Else
-                            g.DrawLine(pn1tB, (FontScl * DymX), (cy(5) * DymY), (FontScl * DymX), (cy(6) * DymY))
+                            g.DrawLine(pn1tNsw, (FontScl * DymX), (cy(5) * DymY), (FontScl * DymX), (cy(6) * DymY))
                     End Select
                 Next
             End If
@@ -1204,11 +1204,11 @@ Partial Public Class SwedenMain
                 '目盛り線
                 DotPi = cy(5) + ((cy(6) - cy(5)) * i / 210)
                 If i Mod 10 = 0 Then
-                    g.DrawLine(pn2tR2, (cx(28) * DymX), (DotPi * DymY), (cx(29) * DymX), (DotPi * DymY))
-                    g.DrawLine(pn2tB, (cx(29) * DymX), (DotPi * DymY), (cx(31) * DymX), (DotPi * DymY))
+                    g.DrawLine(pn2tWsw, (cx(28) * DymX), (DotPi * DymY), (cx(29) * DymX), (DotPi * DymY))
+                    g.DrawLine(pn2tNsw, (cx(29) * DymX), (DotPi * DymY), (cx(31) * DymX), (DotPi * DymY))
                 Else
-                    g.DrawLine(pn1tR, (cx(28) * DymX), (DotPi * DymY), (cx(29) * DymX), (DotPi * DymY))
-                    g.DrawLine(pn1tB, (cx(29) * DymX), (DotPi * DymY), (cx(31) * DymX), (DotPi * DymY))
+                    g.DrawLine(pn1tWsw, (cx(28) * DymX), (DotPi * DymY), (cx(29) * DymX), (DotPi * DymY))
+                    g.DrawLine(pn1tNsw, (cx(29) * DymX), (DotPi * DymY), (cx(31) * DymX), (DotPi * DymY))
                 End If
             Next
             g.DrawLine(pn2tG, (cx(28) * DymX), (cy(5) * DymY), (cx(31) * DymX), (cy(5) * DymY))
@@ -1443,10 +1443,10 @@ Partial Public Class SwedenMain
         pn2tG.Dispose()
         pn1tRp.Dispose()
         pn4.Dispose()
-        pn1tR.Dispose()
-        pn2tR2.Dispose()
-        pn1tB.Dispose()
-        pn2tB.Dispose()
+        pn1tWsw.Dispose()
+        pn2tWsw.Dispose()
+        pn1tNsw.Dispose()
+        pn2tNsw.Dispose()
         ClayBrush.Dispose()
         SandBrush.Dispose()
         GravBrush.Dispose()
@@ -1463,8 +1463,8 @@ Partial Public Class SwedenMain
         HatchBrush1dc.Dispose()
         HatchBrush2dc.Dispose()
         HatchBrush3c.Dispose()
-        BlueBrush.Dispose()
-        RedBrush.Dispose()
+        WswBackBrush.Dispose()
+        NswBackBrush.Dispose()
 
         g = Nothing
 

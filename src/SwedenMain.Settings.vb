@@ -267,16 +267,16 @@ Partial Public Class SwedenMain
                     Case "ShowN"
                         ' Non-numeric text makes the conversion throw, leaving later keys unread.
                         ' The file is already closed by then.
-                        flgNchi = CShort(CInt(cData(1)))
+                        flgNchi = CShort(cData(1))
 
                     Case "ShowQu"
-                        flgQu = CShort(CInt(cData(1)))
+                        flgQu = CShort(cData(1))
 
                     Case "ShowQa"
-                        flgQa = CShort(CInt(cData(1)))
+                        flgQa = CShort(cData(1))
 
                     Case "QaMethod"
-                        QaType = CShort(CInt(cData(1)))
+                        QaType = CShort(cData(1))
 
                     Case "Dicimals"
                         IntKeta = CShort(cData(1))
@@ -358,7 +358,7 @@ Partial Public Class SwedenMain
     ''' Runs whenever a header field gets focus, so the row buttons, including undo of a merge,
     ''' cannot act on Grid1NowRow while headers are edited.
     ''' </summary>
-    Private Sub TIDdis()
+    Private Sub DisableRowButtons()
         BtnIns.Enabled = False
         BtnDel.Enabled = False
         BtnCombUp.Enabled = False
@@ -393,14 +393,14 @@ Partial Public Class SwedenMain
         ' Enter moves focus through TxbChosamei, TxbNumber, TxbDate, TxbTenki, TxbPerson,
         ' TxbSouchi and TxbKaiten, then to the grid. Setting Handled stops the key from being
         ' processed further.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             e.Handled = True
             TxbNumber.Focus()
         End If
     End Sub
 
     Private Sub TxbChosamei_Enter(sender As Object, e As EventArgs) Handles TxbChosamei.Enter
-        TIDdis()
+        DisableRowButtons()
     End Sub
 
     Private Sub TxbNumber_TextChanged(sender As Object, e As EventArgs) Handles TxbNumber.TextChanged
@@ -408,14 +408,14 @@ Partial Public Class SwedenMain
     End Sub
 
     Private Sub TxbNumber_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxbNumber.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             e.Handled = True
             TxbDate.Focus()
         End If
     End Sub
 
     Private Sub TxbNumber_Enter(sender As Object, e As EventArgs) Handles TxbNumber.Enter
-        TIDdis()
+        DisableRowButtons()
     End Sub
 
     Private Sub TxbDate_TextChanged(sender As Object, e As EventArgs) Handles TxbDate.TextChanged
@@ -423,14 +423,14 @@ Partial Public Class SwedenMain
     End Sub
 
     Private Sub TxbDate_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxbDate.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             e.Handled = True
             TxbTenki.Focus()
         End If
     End Sub
 
     Private Sub TxbDate_Enter(sender As Object, e As EventArgs) Handles TxbDate.Enter
-        TIDdis()
+        DisableRowButtons()
     End Sub
 
     Private Sub TxbTenki_TextChanged(sender As Object, e As EventArgs) Handles TxbTenki.TextChanged
@@ -438,14 +438,14 @@ Partial Public Class SwedenMain
     End Sub
 
     Private Sub TxbTenki_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxbTenki.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             e.Handled = True
             TxbPerson.Focus()
         End If
     End Sub
 
     Private Sub TxbTenki_Enter(sender As Object, e As EventArgs) Handles TxbTenki.Enter
-        TIDdis()
+        DisableRowButtons()
     End Sub
 
     Private Sub TxbPerson_TextChanged(sender As Object, e As EventArgs) Handles TxbPerson.TextChanged
@@ -453,14 +453,14 @@ Partial Public Class SwedenMain
     End Sub
 
     Private Sub TxbPerson_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxbPerson.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             e.Handled = True
             TxbSouchi.Focus()
         End If
     End Sub
 
     Private Sub TxbPerson_Enter(sender As Object, e As EventArgs) Handles TxbPerson.Enter
-        TIDdis()
+        DisableRowButtons()
     End Sub
 
     Private Sub TxbSouchi_TextChanged(sender As Object, e As EventArgs) Handles TxbSouchi.TextChanged
@@ -468,14 +468,14 @@ Partial Public Class SwedenMain
     End Sub
 
     Private Sub TxbSouchi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxbSouchi.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             e.Handled = True
             TxbKaiten.Focus()
         End If
     End Sub
 
     Private Sub TxbSouchi_Enter(sender As Object, e As EventArgs) Handles TxbSouchi.Enter
-        TIDdis()
+        DisableRowButtons()
     End Sub
 
     Private Sub TxbKaiten_TextChanged(sender As Object, e As EventArgs) Handles TxbKaiten.TextChanged
@@ -483,14 +483,14 @@ Partial Public Class SwedenMain
     End Sub
 
     Private Sub TxbKaiten_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxbKaiten.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             e.Handled = True
             CustomDataGridView1.Focus()
         End If
     End Sub
 
     Private Sub TxbKaiten_Enter(sender As Object, e As EventArgs) Handles TxbKaiten.Enter
-        TIDdis()
+        DisableRowButtons()
     End Sub
 
     Private Sub TxbTokki_TextChanged(sender As Object, e As EventArgs) Handles TxbTokki.TextChanged
@@ -498,7 +498,7 @@ Partial Public Class SwedenMain
     End Sub
 
     Private Sub TxbTokki_Enter(sender As Object, e As EventArgs) Handles TxbTokki.Enter
-        TIDdis()
+        DisableRowButtons()
     End Sub
 
     Private Sub TxbTokkiFont_TextChanged(sender As Object, e As EventArgs) Handles TxbTokkiFont.TextChanged
@@ -506,11 +506,11 @@ Partial Public Class SwedenMain
     End Sub
 
     Private Sub TxbTokkiFont_Enter(sender As Object, e As EventArgs) Handles TxbTokkiFont.Enter
-        TIDdis()
+        DisableRowButtons()
     End Sub
 
     Private Sub TxbTokkiFont_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxbTokkiFont.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             e.Handled = True
             TxbTokki.Focus()
         End If

@@ -248,8 +248,8 @@ Partial Public Class SwedenMain
                 .Rows(n).Cells(0).Value = Swdata(0, n)
                 .Rows(n).Cells(1).Value = Swdata(1, n)
                 .Rows(n).Cells(2).Value = Swdata(2, n)
-                If Swkiji(0, n) = "4" Then .Rows(n).Cells(3).Value = "" Else .Rows(n).Cells(3).Value = CStr(Swkiji(0, n))
-                .Rows(n).Cells(4).Value = CStr(Swkiji(1, n))
+                If Swkiji(0, n) = "4" Then .Rows(n).Cells(3).Value = "" Else .Rows(n).Cells(3).Value = Swkiji(0, n)
+                .Rows(n).Cells(4).Value = Swkiji(1, n)
             Next
         End With
     End Sub
@@ -259,7 +259,7 @@ Partial Public Class SwedenMain
     End Sub
 
     Private Sub CustomDataGridView1_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles CustomDataGridView1.CellValueChanged
-        SweModule1.HenkouFlg = 1
+        HenkouFlg = 1
     End Sub
     Private Sub CustomDataGridView1_Leave(sender As System.Object, e As System.EventArgs) Handles CustomDataGridView1.Leave
         With CustomDataGridView1
