@@ -1,7 +1,6 @@
 Option Strict On
 
 Imports System.Drawing.Printing
-Imports System.ComponentModel
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class SwedenMain
